@@ -88,3 +88,7 @@ Partial Class frmGeneral
     Public WithEvents Label20 As System.Windows.Forms.Label
     Public WithEvents Frame7 As System.Windows.Forms.GroupBox
 End Class
+Partial Class frmGeneral
+	Private Sub InitializeComponent()
+	End Sub
+End Class

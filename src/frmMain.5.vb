@@ -63,7 +63,7 @@ Partial Friend Class frmMain
         '平面図
         If (frmFloor(GKai) Is Nothing = False) Then
             'UPGRADE_WARNING: オブジェクト frmFloor(GKai).HeimenPic.Cls に既定のプロパティが存在するかどうかを確認できません。 詳しくは、'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6BA9B8D2-2A32-4B6E-8D36-44949974A5B4"' をクリックしてください。
-            frmFloor(GKai).HeimenPic.CLS()
+            PictureBoxHelper.CLS(frmFloor(GKai).HeimenPic)
         End If
         Call FloorLineShow()
         'UPGRADE_WARNING: On Error ステートメントが見つかりました。メソッド内で on error を使用する場合、'デフォルトのエラー処理の範囲を変更します。 詳しくは、'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="24EAF422-30D0-4171-92D8-DA43A856FBAE"' をクリックしてください。

@@ -84,3 +84,7 @@ Partial Class frmMain
 	Public WithEvents mnuRekka As System.Windows.Forms.ToolStripMenuItem
 #End Region
 End Class
+Partial Class frmMain
+	Private Sub InitializeComponent()
+	End Sub
+End Class

@@ -15,7 +15,7 @@ Imports System.Reflection
 <Assembly: System.Reflection.AssemblyCompanyAttribute("Ellero"),  _
  Assembly: System.Reflection.AssemblyConfigurationAttribute("Debug"),  _
  Assembly: System.Reflection.AssemblyFileVersionAttribute("1.0.0.0"),  _
- Assembly: System.Reflection.AssemblyInformationalVersionAttribute("1.0.0+738317b4f16240c3953f94d19af8504b2d11087a"),  _
+ Assembly: System.Reflection.AssemblyInformationalVersionAttribute("1.0.0+0c0687e4f0e652a23f4ed393dfc08c6d9d7bf1fc"),  _
  Assembly: System.Reflection.AssemblyProductAttribute("Ellero"),  _
  Assembly: System.Reflection.AssemblyTitleAttribute("Ellero"),  _
  Assembly: System.Reflection.AssemblyVersionAttribute("1.0.0.0")> 

@@ -1,0 +1,3 @@
+Friend Class Rekka
+    Inherits Form
+End Class

@@ -1,0 +1,132 @@
+''' <summary>
+''' The project's data and the routines that the forms, the floor windows and the output pages share.
+''' Plans are kept in twips, 480 to a module (Mod_mm millimetres).
+''' </summary>
+Public Module mGlobal
+
+    '概要 (frmGeneral)
+    Public TableCHK As Boolean
+    Public ProCHK As Short
+    Public HouhouCHK As Short
+    Public Mod_mm As Single
+    Public Homeinfo(6) As String
+    Public Syunkou As Short
+    Public Htairyoku As Short
+    Public FloorCount As Short
+    Public SRC As Single
+    Public Omosa As Short
+    Public Z As Single
+    Public Jiban As Single
+    Public Keijo(3) As Short
+    Public Sekisetu As Single
+    Public Setsugou As Short
+    Public Kiso As Short
+    Public Yuka As Single
+    Public M4open As Boolean
+    Public Column As Short
+    Public TsY, TsM, TsD As String
+    Public Area1 As Single
+
+    '劣化度 (Rekka)
+    Public Rekkado(1, 13) As Short
+    Public RekkaD As Single
+    Public RekkaDH As Single
+    Public RekkaCHK As Boolean
+    Public RConst(13) As Single
+
+    '平面 (Heimen): WallLine f 0..3 = x1, y1, x2, y2; 4..6 = wall kinds of WallSize_1..3;
+    '7..9 = counts of WNi_1..3; 10 = WallSetsu; 11 = mark (SinHo); 12 = Wallkiso
+    Public Const MaxElm As Integer = 999
+    Public GKai As Short = 1
+    Public WallLine(3, 12, MaxElm) As Single
+    Public ColLine(3, 19, MaxElm) As Single
+    Public TWallLine(3, 5, MaxElm) As Single
+    Public OutPoint(3, 1, MaxElm) As Single
+    Public OutPCou(3) As Integer
+    Public OutArea(3, 1, 1) As Single
+    Public OutLineCou(3) As Integer
+    Public WallCou(3) As Integer
+    Public OutCheck(3) As Boolean
+    Public WallCheck(3) As Boolean
+    Public OutLineInput, WallInput, ColInput, TWallInput As Boolean
+    Public ChangeInput As Boolean
+    Public ChangeIndex As Integer
+    Public ColSize As Short
+    Public TWallSize As Short
+    Public SinHo As Boolean
+    Public CList(4) As Single
+    Public WallNam(60) As String
+    Public lDocumentCount As Integer
+
+    '計算結果 (Output)
+    Public AreaA(3, 3, 1) As Single
+    Public Qy(3, 3, 3) As Single
+    Public Qs As Single
+    Public Qyab(3, 3, 1) As Single
+    Public Qr(3, 3, 1) As Single
+    Public AWcount(3, 3, 1) As Integer
+    Public ACcount(3, 3, 1) As Integer
+    Public AWinfo(5, 3, 3, 1, MaxElm) As Single
+    Public ACinfo(3, 3, 3, 1, MaxElm) As Single
+    Public AWP(3, 3, 1) As Single
+    Public AWPw(3, 3, 1) As Single
+    Public AWPe(3, 3, 1) As Single
+    Public G_QWiX(3), G_QWiY(3), G_QWiXX(3), G_QWiYY(3), G_QWi_X(3), G_QWi_Y(3) As Single
+    Public HumeiW As Boolean
+    Public Hoan As Boolean
+    Public y_shiyou As Short
+    Public FirstKai As Short = 1
+    Public PageNo As Short
+    Public PageCount As Short
+    Public LWP1 As Integer = 1
+    Public LWP2 As Integer = 2
+    Public KinyuB(2) As Short
+    Public KinyuC(3) As String
+    Public SaveCHK As Boolean
+    Public SaveOK As Boolean
+
+    ''' <summary>The screen's twips per pixel at 96 dpi.</summary>
+    Private Const TwipsPerPixel As Integer = 15
+
+    Public Function Twips2Pixels(ByVal twips As Single) As Integer
+        Return CInt(twips / TwipsPerPixel)
+    End Function
+
+    Public Function Pixels2Twips(ByVal pixels As Single) As Integer
+        Return CInt(pixels * TwipsPerPixel)
+    End Function
+
+    ''' <summary>Start values of the project data.</summary>
+    Public Sub Init()
+        '劣化度の存在点数 (一般診断法 表「劣化度による低減係数」の部位 1..13)
+        Dim r() As Single = {0, 2, 2, 2, 4, 2, 1, 1, 1, 2, 2, 2, 1, 2}
+        Array.Copy(r, RConst, r.Length)
+        GKai = 1
+        FirstKai = 1
+        For i As Integer = 0 To 3
+            KinyuC(i) = ""
+        Next
+    End Sub
+
+    ''' <summary>Only the general data can be entered until a project exists.</summary>
+    Public Sub MenuFalse()
+        MenuEnable(False)
+    End Sub
+
+    Public Sub MenuTrue()
+        MenuEnable(True)
+    End Sub
+
+    Private Sub MenuEnable(ByVal b As Boolean)
+        With My.Forms.frmMain
+            For Each m As ToolStripItem In New ToolStripItem() {.mnuFileSave, .mnuFileSaveAs, .mnuFilePrint, .mnuReShow, .mnu1F, .mnuRekka, .mnumakeOutline, .mnumakeWall, .mnumakeColumn, .mnumakeTWall, .mnuanalysisanalysis, .保存, .印刷, .再表示, .劣化度の入力, .階_１, .外周の入力, .壁の入力, .柱の入力, .腰壁の入力, .計算}
+                m.Enabled = b
+            Next
+            .mnu2F.Enabled = b And FloorCount >= 2
+            .階_２.Enabled = .mnu2F.Enabled
+            .mnu3F.Enabled = b And FloorCount >= 3
+            .階_３.Enabled = .mnu3F.Enabled
+        End With
+    End Sub
+
+End Module
