@@ -46,6 +46,8 @@ Public Module mGlobal
     Public OutArea(3, 1, 1) As Single
     Public OutLineCou(3) As Integer
     Public WallCou(3) As Integer
+    Public ColCou(3) As Integer
+    Public TWallCou(3) As Integer
     Public OutCheck(3) As Boolean
     Public WallCheck(3) As Boolean
     Public OutLineInput, WallInput, ColInput, TWallInput As Boolean
@@ -56,6 +58,7 @@ Public Module mGlobal
     Public SinHo As Boolean
     Public CList(4) As Single
     Public WallNam(60) As String
+    Public WallKijun(60) As Single
     Public lDocumentCount As Integer
 
     '計算結果 (Output)
@@ -101,6 +104,40 @@ Public Module mGlobal
         '劣化度の存在点数 (一般診断法 表「劣化度による低減係数」の部位 1..13)
         Dim r() As Single = {0, 2, 2, 2, 4, 2, 1, 1, 1, 2, 2, 2, 1, 2}
         Array.Copy(r, RConst, r.Length)
+        '壁の仕様 (WallNam) と壁基準耐力 kN/m (WallKijun): 一般診断法 (2012年改訂版)「表 工法の種類と壁基準耐力」、
+        '開口壁は同「方法1 開口壁の耐力」による。0-9, 25-45 面材・仕上げ, 10-24 筋かい, 58-60 両方の選択肢
+        Dim W As Action(Of Integer, String, Single) = Sub(c, n, v)
+                                                          WallNam(c) = n
+                                                          WallKijun(c) = v
+                                                      End Sub
+        For i As Integer = 0 To 60
+            W(i, "－", 0)
+        Next
+        W(0, "なし", 0)
+        W(1, "不明", 0)
+        W(2, "土塗り壁 塗厚40mm以上50mm未満", 2.4)
+        W(3, "土塗り壁 塗厚50mm以上70mm未満", 2.8)
+        W(4, "土塗り壁 塗厚70mm以上90mm未満", 3.5)
+        W(5, "土塗り壁 塗厚90mm以上", 3.9)
+        W(10, "筋かい 鉄筋φ9mm", 1.6)
+        W(11, "筋かい 木材15×90mm以上", 1.6)
+        W(12, "筋かい 木材30×90mm以上 BP金物", 2.4)
+        W(13, "筋かい 木材30×90mm以上 釘打ち", 1.9)
+        W(14, "筋かい 木材45×90mm以上 BP-2金物", 3.2)
+        W(15, "筋かい 木材45×90mm以上 釘打ち", 2.6)
+        W(16, "筋かい 木材90×90mm以上 M12ボルト", 4.8)
+        W(17, "筋かい 木材90×90mm以上 釘打ち", 2.9)
+        W(25, "構造用合板 (耐力壁仕様)", 5.2)
+        W(26, "構造用合板 (準耐力壁等仕様)", 3.1)
+        W(27, "構造用パネル(OSB) (耐力壁仕様)", 5.0)
+        W(28, "構造用パネル(OSB) (準耐力壁等仕様)", 2.9)
+        W(29, "ラスシートモルタル塗り", 2.5)
+        W(30, "木ずり下地モルタル塗り", 2.2)
+        W(31, "窯業系サイディング張り", 1.7)
+        W(32, "せっこうボード張り", 1.1)
+        W(33, "化粧合板 (厚5.5mm以上)", 1.4)
+        W(58, "窓型開口", 0.6)
+        W(59, "掃出し型開口", 0.3)
         GKai = 1
         FirstKai = 1
         For i As Integer = 0 To 3
