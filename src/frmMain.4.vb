@@ -246,7 +246,7 @@ MenuErr:
 
     End Sub
 
-    Private Sub frmMain_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmMain_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Dim Answer As Short
         If Me.WindowState <> System.Windows.Forms.FormWindowState.Minimized Then '（表示方法<>縮小の時
 
@@ -258,12 +258,12 @@ MenuErr:
             If Answer = MsgBoxResult.Yes Then '「保存」選択の時
                 SaveOK = False '保存
                 mnuFileSave_Click(mnuFileSave, New System.EventArgs()) '保存処理を実行
-                If SaveOK = False Then Exit Sub '保存キャンセル
+                If SaveOK = False Then eventArgs.Cancel = True : Exit Sub '保存キャンセル
                 End
             ElseIf Answer = MsgBoxResult.No Then
                 End
             ElseIf Answer = MsgBoxResult.Cancel Then
-
+                eventArgs.Cancel = True
             End If
         End If
     End Sub
