@@ -10,7 +10,7 @@ Public Module mDataFile
     ''' <summary>What the user enters: general data, deterioration, the plans of every floor, the last-page entries.</summary>
     Private ReadOnly Names() As String = {"TableCHK", "ProCHK", "HouhouCHK", "Mod_mm", "Homeinfo", "Syunkou", "Htairyoku", "FloorCount", "SRC", "Omosa", "Z", "Jiban", "Keijo", "Sekisetu", "Setsugou", "Kiso", "Yuka", "M4open", "Column", "TsY", "TsM", "TsD", "Area1",
         "Rekkado", "RekkaD", "RekkaDH", "RekkaCHK",
-        "WallLine", "ColLine", "TWallLine", "OutPoint", "OutPCou", "OutArea", "OutLineCou", "WallCou", "OutCheck", "WallCheck",
+        "WallLine", "ColLine", "TWallLine", "OutPoint", "OutPCou", "OutArea", "OutLineCou", "WallCou", "ColCou", "TWallCou", "OutCheck", "WallCheck",
         "KinyuB", "KinyuC"}
 
     Private ReadOnly Inv As Globalization.CultureInfo = Globalization.CultureInfo.InvariantCulture
