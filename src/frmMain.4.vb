@@ -268,7 +268,7 @@ MenuErr:
         End If
     End Sub
 
-    Public Sub mnu1F_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnu1F.Click
+    Public Sub mnu1F_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnu1F.Click, 階_１.Click
         Dim BtnName As System.Windows.Forms.ToolStripButton
         If Not (OutLineInput = True And OutLineCou(GKai) > 0 And OutCheck(GKai) = False) And Not (WallInput = True And WallCou(GKai) > 0 And WallCheck(GKai) = False) Then
             GKai = 1
@@ -305,7 +305,7 @@ MenuErr:
         End If
     End Sub
 
-    Public Sub mnu2F_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnu2F.Click
+    Public Sub mnu2F_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnu2F.Click, 階_２.Click
         Dim BtnName As System.Windows.Forms.ToolStripButton
 
         If Not (OutLineInput = True And OutLineCou(GKai) > 0 And OutCheck(GKai) = False) And Not (WallInput = True And WallCou(GKai) > 0 And WallCheck(GKai) = False) Then
@@ -334,7 +334,7 @@ MenuErr:
         End If
     End Sub
 
-    Public Sub mnu3F_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnu3F.Click
+    Public Sub mnu3F_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnu3F.Click, 階_３.Click
         Dim BtnName As System.Windows.Forms.ToolStripButton
         If Not (OutLineInput = True And OutLineCou(GKai) > 0 And OutCheck(GKai) = False) And Not (WallInput = True And WallCou(GKai) > 0 And WallCheck(GKai) = False) Then
             GKai = 3
@@ -372,11 +372,11 @@ MenuErr:
 
     End Sub
 
-    Public Sub mnumakeColumn_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnumakeColumn.Click
+    Public Sub mnumakeColumn_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnumakeColumn.Click, 柱の入力.Click
         Dim BtnName As System.Windows.Forms.ToolStripButton
         On Error Resume Next
         If Not (ActiveMdiChild.Text = StringHolder.GetString(846, 1879050007, "Ì楐") Or ActiveMdiChild.Text = StringHolder.GetString(847, 1879050365, "鷊" & ChrW(&HF457)) Or ActiveMdiChild.Text = StringHolder.GetString(848, 1879050423, "랂" & ChrW(&HDE1C))) Then
-            BtnName = tbToolBar.Items.Item(StringHolder.GetString(849, 1879055412, ""))
+            BtnName = 柱の入力
             BtnName.Checked = False
         Else
             On Error GoTo 0
@@ -385,7 +385,7 @@ MenuErr:
                     Call AllFalse()
                     Call FrameInput()
                     Toolbar1.Visible = True
-                    BtnName = tbToolBar.Items.Item(StringHolder.GetString(850, 1879055412, ""))
+                    BtnName = 柱の入力
                     BtnName.Checked = True
                     mnumakeColumn.Checked = True
                     FrameCol.Visible = True
@@ -396,7 +396,7 @@ MenuErr:
                     Call AllFalse()
                 End If
             Else
-                BtnName = tbToolBar.Items.Item(StringHolder.GetString(851, 1879055412, ""))
+                BtnName = 柱の入力
                 BtnName.Checked = False
                 mnumakeColumn.Checked = False
             End If
