@@ -44,7 +44,8 @@ Partial Friend Class frmMain
     End Sub
 
     '壁パネル: CList(0..2) は選んだ仕様の番号 (項目の先頭), 3 = 接合部, 4 = 基礎
-    Private Sub WallSize_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles WallSize_1.TextChanged, WallSize_2.TextChanged, WallSize_3.TextChanged
+    '(Mono raises no TextChanged when a DropDownList's choice changes: SelectedIndexChanged too)
+    Private Sub WallSize_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles WallSize_1.TextChanged, WallSize_2.TextChanged, WallSize_3.TextChanged, WallSize_1.SelectedIndexChanged, WallSize_2.SelectedIndexChanged, WallSize_3.SelectedIndexChanged
         If Not bLoaded Then Exit Sub
         Dim n As Integer = Array.IndexOf(WallSize, eventSender)
         CList(n) = Val(WallSize(n).Text)
