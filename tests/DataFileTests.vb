@@ -29,6 +29,7 @@ Public Class DataFileTests
         f.mnuFileSave_Click(f.mnuFileSave, EventArgs.Empty)
         Assert.Equal(IO.File.ReadAllText(path), IO.File.ReadAllText(again))
         f.Close()
+        IO.File.Delete(path) : IO.File.Delete(again)
     End Sub
 
     <Fact>
