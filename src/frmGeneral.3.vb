@@ -400,6 +400,130 @@ Partial Friend Class frmGeneral
 		
 	End Sub
 	
+	
+	Private Sub CommandOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CommandOK.Click
+		If Opt_M1.Checked Then ProCHK = 0 Else ProCHK = 1
+		If Opt_P1.Checked Then HouhouCHK = 1 Else HouhouCHK = 2
+		
+		Mod_mm = Val(Txt_M.Text)
+		Homeinfo(0) = Txt_Hnam.Text
+		Homeinfo(1) = Txt_Add.Text
+		Homeinfo(2) = ComboYnam.Text
+		Homeinfo(3) = ComboYno.Text
+		Homeinfo(4) = Combo_Roof.Text
+		Homeinfo(5) = Combo_Wall.Text
+		Homeinfo(6) = Irainame.Text
+		
+		If Opt_Old9.Checked Then Syunkou = 1 Else Syunkou = 2
+		If RD2.Checked Then Htairyoku = 2 Else Htairyoku = 1
+		
+		If Opt_1F.Checked Then
+			FloorCount = 1
+		ElseIf Opt_2F.Checked Then
+			FloorCount = 2
+		ElseIf Opt_3F.Checked Then
+			FloorCount = 3
+		Else
+			FloorCount = 0
+		End If
+		
+		If CheckSRC.Checked Then SRC = 1.2F Else SRC = 1.0F
+		
+		If Opt_L.Checked Then
+			Omosa = 1
+		ElseIf Opt_H.Checked Then
+			Omosa = 2
+		ElseIf Opt_HH.Checked Then
+			Omosa = 3
+		Else
+			Omosa = 0
+		End If
+		
+		If Opt_Z10.Checked Then
+			Z = 1.0F
+		ElseIf Opt_Z09.Checked Then
+			Z = 0.9F
+		ElseIf Opt_Z08.Checked Then
+			Z = 0.8F
+		ElseIf Opt_Z07.Checked Then
+			Z = 0.7F
+		Else
+			Z = Val(TextZ.Text)
+		End If
+		
+		If Opt_F15.Checked Then Jiban = Val(Text_Jiban.Text) Else Jiban = 1
+		
+		If Htairyoku = 1 Then
+			If Opt_K11.Checked Then Keijo(1) = 1 Else Keijo(1) = 2
+			If FloorCount >= 2 Then
+				If Opt_K21.Checked Then Keijo(2) = 1 Else Keijo(2) = 2
+			End If
+			If FloorCount = 3 Then
+				If Opt_K31.Checked Then Keijo(3) = 1 Else Keijo(3) = 2
+			End If
+		Else
+			Keijo(1) = NGB_Keijo(NGB1_1, NGB1_2, NGB1_3)
+			If FloorCount = 3 Then Keijo(2) = NGB_Keijo(NGB2_1, NGB2_2, NGB2_3)
+		End If
+		
+		If Opt_snow(1).Checked Then Sekisetu = Val(Text_snow.Text) / 100 Else Sekisetu = 0
+		
+		If Opt_JJ1.Checked Then
+			Setsugou = 1
+		ElseIf Opt_JJ2.Checked Then
+			Setsugou = 2
+		ElseIf Opt_JJ3.Checked Then
+			Setsugou = 3
+		ElseIf Opt_JJ4.Checked Then
+			Setsugou = 4
+		Else
+			Setsugou = 0
+		End If
+		
+		If Opt_F1.Checked Then
+			Kiso = 1
+		ElseIf Opt_F2.Checked Then
+			Kiso = 2
+		ElseIf Opt_F3.Checked Then
+			Kiso = 3
+		Else
+			Kiso = 0
+		End If
+		
+		If Opt_S1.Checked Then
+			Yuka = 1.0F
+		ElseIf Opt_S2.Checked Then
+			Yuka = 2.0F
+		ElseIf Opt_S3.Checked Then
+			Yuka = 3.0F
+		Else
+			Yuka = 0
+		End If
+		
+		M4open = M4nuke.Checked
+		If Opt_C140.Checked Then Column = 1 Else Column = 2
+		
+		TsY = InvY.Text
+		TsM = InvM.Text
+		TsD = InvD.Text
+		
+		If Htairyoku = 2 And CheckSRC.Checked Then Area1 = Val(Text_area1.Text) Else Area1 = 0
+		
+		TableCHK = True
+		SaveCHK = False
+		MenuTrue()
+		Me.Close()
+	End Sub
+	
+	
+	''' <summary>1, 2 or 3 for the checked one of a floor's shape buttons (NGB1..3), 0 for none.</summary>
+	Private Function NGB_Keijo(ByVal b1 As RadioButton, ByVal b2 As RadioButton, ByVal b3 As RadioButton) As Short
+		If b1.Checked Then Return 1
+		If b2.Checked Then Return 2
+		If b3.Checked Then Return 3
+		Return 0
+	End Function
+	
     
     Private Sub Label_M3_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Label_M3.Click
 		Maru3.ShowDialog()
