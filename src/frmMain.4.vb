@@ -367,7 +367,7 @@ MenuErr:
         End If
     End Sub
 
-    Public Sub mnuGeneral_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuGeneral.Click
+    Public Sub mnuGeneral_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuGeneral.Click, 概要の入力.Click
         frmGeneral.ShowDialog()
 
     End Sub
