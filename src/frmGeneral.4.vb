@@ -85,6 +85,9 @@ Partial Friend Class frmGeneral
             C_BOO = True
         End If
     End Sub
+    Private Sub frmGeneral_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
+        C_BOO = True
+    End Sub
     Private Sub Label14_Click(sender As Object, e As EventArgs) Handles Label14.Click
         Dim object_help3 As New help3
         object_help3.ShowDialog()
