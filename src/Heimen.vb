@@ -37,6 +37,8 @@ Friend Class Heimen
     End Function
 
     Public Sub HeimenPic_MouseDown(ByVal eventSender As Object, ByVal e As MouseEventArgs) Handles HeimenPic.MouseDown
+        '(Mono では子ウィンドウのクリックで MdiChildActivate が起きない: 別の階なら Activate で起こす)
+        If Array.IndexOf(My.Forms.frmMain.frmFloor, Me) <> GKai Then Activate()
         Dim x As Single = Pixels2Twips(e.X)
         Dim y As Single = Pixels2Twips(e.Y)
         Dim gx As Single = Math.Round(x / 480) * 480
