@@ -106,6 +106,11 @@ Public Module mGlobal
         For i As Integer = 0 To 3
             KinyuC(i) = ""
         Next
+        If IO.File.Exists(Kankyou.FileName) Then
+            Dim v() As String = IO.File.ReadAllLines(Kankyou.FileName)
+            LWP1 = CInt(v(0))
+            LWP2 = CInt(v(1))
+        End If
     End Sub
 
     ''' <summary>Only the general data can be entered until a project exists.</summary>
