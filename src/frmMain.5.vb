@@ -45,7 +45,7 @@ Partial Friend Class frmMain
     End Sub
 #End Region
 #Region "障子格子"
-    Public Sub mnuRekka_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuRekka.Click
+    Public Sub mnuRekka_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuRekka.Click, 劣化度の入力.Click
         If (IsNothing(Rekka) = False) Then
             Rekka.Close()
             Rekka.Dispose()
