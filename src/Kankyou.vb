@@ -9,8 +9,8 @@ Friend Class Kankyou
 
     Friend WithEvents NumLWP1 As New NumericUpDown With {.Location = New Point(160, 12), .Width = 60, .Minimum = 1, .Maximum = 10}
     Friend WithEvents NumLWP2 As New NumericUpDown With {.Location = New Point(160, 42), .Width = 60, .Minimum = 1, .Maximum = 10}
-    Friend WithEvents CommandOK As New Button With {.Text = "OK", .Location = New Point(40, 80)}
-    Friend WithEvents CommandCancel As New Button With {.Text = "キャンセル", .Location = New Point(130, 80)}
+    Friend WithEvents CommandOK As New Button With {.Text = "OK", .Location = New Point(30, 80), .Size = New Size(90, 26)}
+    Friend WithEvents CommandCancel As New Button With {.Text = "キャンセル", .Location = New Point(130, 80), .Size = New Size(90, 26)}
 
     Public Sub New()
         Text = "環境設定"
