@@ -1,3 +1,0 @@
-Friend Class Rekka
-    Inherits Form
-End Class
