@@ -76,11 +76,20 @@ Friend Class help3
     End Sub
 End Class
 Friend Class Rmaru1
-    Inherits Form
+    Inherits HelpForm
+    Public Sub New()
+        MyBase.New("① 劣化度")
+    End Sub
 End Class
 Friend Class Rmaru2
-    Inherits Form
+    Inherits HelpForm
+    Public Sub New()
+        MyBase.New("② 劣化度")
+    End Sub
 End Class
 Friend Class Rmaru3
-    Inherits Form
+    Inherits HelpForm
+    Public Sub New()
+        MyBase.New("③ 劣化度")
+    End Sub
 End Class
