@@ -1,6 +1,3 @@
-' WinForms under Mono is not thread-safe (forms made at once in two test classes break its printer setup): one test at a time.
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
-
 Public Class MenuTests
 
     <Fact>
