@@ -32,9 +32,9 @@ Partial Module Output
             My.Application.Info.Version.Revision &
             j.StringHolder.GetString(2119, 1879066546,
             "　第") & CStr(PP) & _
-                     j.StringHolder.GetString(2058,  ,
+                     j.StringHolder.GetString(2058, 1879066541,
             "頁"))
-            PPList = CStr(Now678)
+            PPList = CStr(Now)
             .CurrentX = 10764 - .TextWidth(PPList)
             .CurrentY = 600
             obj.Print(PPList)

@@ -76,7 +76,7 @@ Partial Module Output
             .CurrentX = 684
             .CurrentY = 600
             Pr.Print("≸≕≔∀∃∅∇∞≠≑≗∋∋∕∝∞≩∥∳" & CStr(My.Application.Info.Version.Major) & "¸" & CStr(My.Application.Info.Version.Minor) & "¸" & CStr(My.Application.Info.Version.Revision) & "" & CStr(PP))
-            s = CStr(Now678)
+            s = CStr(Now)
             .CurrentX = 10764 - .TextWidth(s)
             .CurrentY = 600
             Pr.Print(s)
@@ -1143,7 +1143,7 @@ Partial Module Output
                                     .CurrentX = CInt(5364 - .TextWidth(s) / 2)
                                     Pr.Print(s)
                                 Case 8
-                                    Dim Coef As Single = Single.Parse(CoefStr)
+                                    Dim Coef As Single = Val(CoefStr)
                                     WtB = UnitW2 * Coef * AreaA(0, 3, 0)
                                     s = Format(WtB, ChrW(&HE4C5) & ChrW(&HE4D8) & ChrW(&HE4C7) & ChrW(&HE4C8))
                                     .CurrentX = 6444 - .TextWidth(s)
@@ -1287,7 +1287,7 @@ Partial Module Output
                                         .CurrentX = CInt(5364 - .TextWidth(s) / 2)
                                         Pr.Print(s)
                                     Case 8
-                                        Dim Coef As Single = Single.Parse(CoefStr)
+                                        Dim Coef As Single = Val(CoefStr)
                                         WtB = UnitW2 * Coef * AreaA(0, 3, 0)
                                         s = Format(WtB, ChrW(&HE4C5) & ChrW(&HE4D8) & ChrW(&HE4C7) & ChrW(&HE4C8))
                                         .CurrentX = 6444 - .TextWidth(s)
@@ -1349,7 +1349,7 @@ Partial Module Output
                                         .CurrentX = CInt(5364 - .TextWidth(s) / 2)
                                         Pr.Print(s)
                                     Case 8
-                                        Dim Coef As Single = Single.Parse(CoefStr)
+                                        Dim Coef As Single = Val(CoefStr)
                                         WtC = UnitW2 * Coef * AreaA(0, 2, 0)
                                         s = Format(WtC, ChrW(&HE4C5) & ChrW(&HE4D8) & ChrW(&HE4C7) & ChrW(&HE4C8))
                                         .CurrentX = 6444 - .TextWidth(s)
@@ -1555,7 +1555,7 @@ Partial Module Output
                                     .CurrentX = CInt(5364 - .TextWidth(s) / 2)
                                     Pr.Print(s)
                                 Case 8
-                                    Dim Coef As Single = Single.Parse(CoefStr)
+                                    Dim Coef As Single = Val(CoefStr)
                                     WtB = UnitW2 * Coef * AreaA(0, 3, 0)
                                     s = Format(WtB, ChrW(&HE4C5) & ChrW(&HE4D8) & ChrW(&HE4C7) & ChrW(&HE4C8))
                                     .CurrentX = 6444 - .TextWidth(s)
@@ -1698,7 +1698,7 @@ Partial Module Output
                                         .CurrentX = CInt(5364 - .TextWidth(s) / 2)
                                         Pr.Print(s)
                                     Case 8
-                                        Dim Coef As Single = Single.Parse(CoefStr)
+                                        Dim Coef As Single = Val(CoefStr)
                                         WtB = UnitW2 * Coef * AreaA(0, 3, 0)
                                         s = Format(WtB, ChrW(&HE4C5) & ChrW(&HE4D8) & ChrW(&HE4C7) & ChrW(&HE4C8))
                                         .CurrentX = 6444 - .TextWidth(s)
@@ -1760,7 +1760,7 @@ Partial Module Output
                                         .CurrentX = CInt(5364 - .TextWidth(s) / 2)
                                         Pr.Print(s)
                                     Case 8
-                                        Dim Coef As Single = Single.Parse(CoefStr)
+                                        Dim Coef As Single = Val(CoefStr)
                                         WtC = UnitW2 * Coef * AreaA(0, 2, 0)
                                         s = Format(WtC, ChrW(&HE4C5) & ChrW(&HE4D8) & ChrW(&HE4C7) & ChrW(&HE4C8))
                                         .CurrentX = 6444 - .TextWidth(s)
@@ -2003,7 +2003,7 @@ Partial Module Output
                             .CurrentY = CInt(989 + (Row + 2) * RowH + RowH / 2 - .TextHeight(s) / 2)
                             .CurrentX = CInt(5364 - .TextWidth(s) / 2)
                             Pr.Print(s)
-                            Coef = Single.Parse(CoefStr)
+                            Coef = Val(CoefStr)
                             WtQ = UnitW2 * Coef * AreaA(0, 2, 0)
                             Dim AreaTmp As Double = AreaA(0, 2, 0)
                             Dim WtTmp As Double = UnitW1 * AreaTmp
@@ -2190,7 +2190,7 @@ Partial Module Output
                             .CurrentY = CInt(989 + (Row + RowOfs + 2) * RowH + RowH / 2 - .TextHeight(s) / 2)
                             .CurrentX = CInt(5364 - .TextWidth(s) / 2)
                             Pr.Print(s)
-                            Coef = Single.Parse(CoefStr)
+                            Coef = Val(CoefStr)
                             WtQ = UnitW2 * Coef * AreaA(0, 2, 0)
                             s = Format(WtQ, ChrW(&HE4C5) & ChrW(&HE4D8) & ChrW(&HE4C7) & ChrW(&HE4C8))
                             .CurrentY = CInt(989 + (Row + RowOfs + 2) * RowH + RowH / 2 - .TextHeight(s) / 2)

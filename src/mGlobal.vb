@@ -75,6 +75,7 @@ Public Module mGlobal
     Public AWPw(3, 3, 1) As Single
     Public AWPe(3, 3, 1) As Single
     Public G_QWiX(3), G_QWiY(3), G_QWiXX(3), G_QWiYY(3), G_QWi_X(3), G_QWi_Y(3) As Single
+    Public G_JYUX(3), G_JYUY(3) As Double
     Public HumeiW As Boolean
     Public Hoan As Boolean
     Public y_shiyou As Short
