@@ -87,6 +87,7 @@ Friend Class frmOutput
         Pic.Top = 8
         Pic.Width = _KekkaPic_0.Width
         Pic.Height = _KekkaPic_0.Height
+        Pic.SendToBack()
     End Sub
     Private Sub MouseWheelSetting(ByVal parentCtr As Control)
 
