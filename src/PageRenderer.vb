@@ -20,9 +20,9 @@ Public MustInherit Class PageRenderer
     Private fColor As Long
     Protected Shared ReadOnly TextFormat As StringFormat = MakeTextFormat()
 
-    ''' <summary>Runs a drawing on the page's Graphics (set up by SetUp).</summary>
+    ''' <summary>Runs a drawing on the page's Graphics (units as D converts).</summary>
     Protected MustOverride Sub Draw(ByVal d As Action(Of Graphics))
-    ''' <summary>A Graphics set up by SetUp that measures text as the page draws it.</summary>
+    ''' <summary>A Graphics that measures text as the page draws it.</summary>
     Protected MustOverride Function Measure() As Graphics
 
     Private Shared Function MakeTextFormat() As StringFormat
@@ -31,7 +31,7 @@ Public MustInherit Class PageRenderer
         Return f
     End Function
 
-    ''' <summary>Draws in device dots (libgdiplus misplaces text in other page units).</summary>
+    ''' <summary>Pages are drawn on images, in dots (libgdiplus misplaces text in other page units).</summary>
     Protected Shared Sub SetUp(ByVal g As Graphics)
         g.PageUnit = GraphicsUnit.Pixel
     End Sub
@@ -321,7 +321,8 @@ End Class
 
 ''' <summary>
 ''' All instances write into one print job: StartDoc names the PrintDocument, each NewPage starts a
-''' page, EndDoc prints the pages in order (their drawings are kept until then).
+''' page, EndDoc prints the pages in order (their drawings are kept until then). Each page is drawn
+''' on a 300 dpi image, on which its text is also measured, and the image is printed.
 ''' </summary>
 Public Class PrintRenderer
     Inherits PageRenderer
@@ -329,6 +330,7 @@ Public Class PrintRenderer
     Private Shared Job As PrintDocument
     Private Shared ReadOnly Pages As New List(Of List(Of Action(Of Graphics)))
     Private Shared Measurer As Graphics
+    Private Const Dpi As Integer = 300
 
     Public Shared Sub StartDoc(ByVal doc As PrintDocument)
         Job = doc
@@ -340,10 +342,15 @@ Public Class PrintRenderer
     Public Shared Function EndDoc() As Integer
         Dim n As Integer = 0
         Dim h As PrintPageEventHandler = Sub(sender As Object, e As PrintPageEventArgs)
-                                             SetUp(e.Graphics)
-                                             For Each d As Action(Of Graphics) In Pages(n)
-                                                 d(e.Graphics)
-                                             Next
+                                             Using bmp As Bitmap = PageImage(), g As Graphics = Graphics.FromImage(bmp)
+                                                 g.Clear(Color.White)
+                                                 SetUp(g)
+                                                 For Each d As Action(Of Graphics) In Pages(n)
+                                                     d(g)
+                                                 Next
+                                                 e.Graphics.PageUnit = GraphicsUnit.Inch
+                                                 e.Graphics.DrawImage(bmp, New RectangleF(0, 0, 11906 / 1440.0F, 16838 / 1440.0F))
+                                             End Using
                                              n += 1
                                              e.HasMorePages = n < Pages.Count
                                          End Sub
@@ -368,16 +375,17 @@ Public Class PrintRenderer
         Pages(Pages.Count - 1).Add(d)
     End Sub
 
-    ''' <summary>The printer's measuring Graphics; a 600 dpi image's where no printer is installed.</summary>
+    Private Shared Function PageImage() As Bitmap
+        Dim bmp As New Bitmap(11906 * Dpi \ 1440, 16838 * Dpi \ 1440)
+        bmp.SetResolution(Dpi, Dpi)
+        Return bmp
+    End Function
+
     Protected Overrides Function Measure() As Graphics
         If Measurer Is Nothing Then
-            Try
-                Measurer = Job.PrinterSettings.CreateMeasurementGraphics()
-            Catch ex As Exception
-                Dim bmp As New Bitmap(1, 1)
-                bmp.SetResolution(600, 600)
-                Measurer = Graphics.FromImage(bmp)
-            End Try
+            Dim bmp As New Bitmap(1, 1)
+            bmp.SetResolution(Dpi, Dpi)
+            Measurer = Graphics.FromImage(bmp)
             SetUp(Measurer)
         End If
         Return Measurer
