@@ -94,17 +94,18 @@ Public Module mFloor
             .HeimenDraw.DrawStyle = 0
             .HeimenDraw.DrawWidth = 5
             .HeimenDraw.Line(x1, y1, x2, y2, ColorTranslator.ToOle(Color.Black))
-            Dim L As Label = .NumLabel(.LN, i, CStr(i), (x1 + x2) / 2, (y1 + y2) / 2)
-            If WallLine(Kai, 11, i) = -1 Then
-                .HeimenDraw.DrawWidth = 1
-                .HeimenDraw.Line(x1, y1, x2, y2, ColorTranslator.ToOle(Color.White))
-                L.BackColor = Color.Black
-                L.ForeColor = Color.White
-            Else
-                L.BackColor = Color.White
-                L.ForeColor = Color.Black
-            End If
+            MarkShow(.HeimenDraw, x1, y1, x2, y2, .NumLabel(.LN, i, CStr(i), (x1 + x2) / 2, (y1 + y2) / 2), WallLine(Kai, 11, i) = -1)
         End With
+    End Sub
+
+    '印付きの線は中を白く抜き、ラベルは白黒反転
+    Private Sub MarkShow(ByVal d As PictureBoxHelper, ByVal x1 As Single, ByVal y1 As Single, ByVal x2 As Single, ByVal y2 As Single, ByVal L As Label, ByVal marked As Boolean)
+        If marked Then
+            d.DrawWidth = 1
+            d.Line(x1, y1, x2, y2, ColorTranslator.ToOle(Color.White))
+        End If
+        L.BackColor = If(marked, Color.Black, Color.White)
+        L.ForeColor = If(marked, Color.White, Color.Black)
     End Sub
 
     '腰壁 (OptionTW の線と LNTK)
@@ -117,16 +118,7 @@ Public Module mFloor
             .HeimenDraw.DrawStyle = 0
             .HeimenDraw.DrawWidth = 5
             .HeimenDraw.Line(x1, y1, x2, y2, &H80000002)
-            Dim L As Label = .NumLabel(.LNTK, i, "階段下" & CStr(Size + 1) & "帖間", (x1 + x2) / 2, (y1 + y2) / 2)
-            If TWallLine(Kai, 5, i) = -1 Then
-                .HeimenDraw.DrawWidth = 1
-                .HeimenDraw.Line(x1, y1, x2, y2, ColorTranslator.ToOle(Color.White))
-                L.BackColor = Color.Black
-                L.ForeColor = Color.White
-            Else
-                L.BackColor = Color.White
-                L.ForeColor = Color.Black
-            End If
+            MarkShow(.HeimenDraw, x1, y1, x2, y2, .NumLabel(.LNTK, i, "階段下" & CStr(Size + 1) & "帖間", (x1 + x2) / 2, (y1 + y2) / 2), TWallLine(Kai, 5, i) = -1)
         End With
     End Sub
 

@@ -2,6 +2,7 @@ Public Class MainFormTests
 
     <Fact>
     Public Sub MainFormLoadsWithWallKindsMenusLockedAndPanelsHidden()
+        Global.Ellero.My.MyProject.Forms.frmMain = Nothing
         Dim f As frmMain = Global.Ellero.My.MyProject.Forms.frmMain
         f.Show()
         Application.DoEvents()
