@@ -38,7 +38,11 @@ Friend Class Heimen
 
     Public Sub HeimenPic_MouseDown(ByVal eventSender As Object, ByVal e As MouseEventArgs) Handles HeimenPic.MouseDown
         '(Mono では子ウィンドウのクリックで MdiChildActivate が起きない: 別の階なら Activate で起こす)
-        If Array.IndexOf(My.Forms.frmMain.frmFloor, Me) <> GKai Then Activate()
+        If Array.IndexOf(My.Forms.frmMain.frmFloor, Me) <> GKai Then
+            '外周線・壁の入力途中は 階_１..３ と同じく階を替えない
+            If (OutLineInput And OutLineCou(GKai) > 0 And Not OutCheck(GKai)) Or (WallInput And WallCou(GKai) > 0 And Not WallCheck(GKai)) Then Exit Sub
+            Activate()
+        End If
         Dim x As Single = Pixels2Twips(e.X)
         Dim y As Single = Pixels2Twips(e.Y)
         Dim gx As Single = Math.Round(x / 480) * 480

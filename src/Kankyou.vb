@@ -28,6 +28,7 @@ Friend Class Kankyou
     Private Sub CommandOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CommandOK.Click
         LWP1 = NumLWP1.Value
         LWP2 = NumLWP2.Value
+        IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(FileName))
         IO.File.WriteAllLines(FileName, New String() {CStr(LWP1), CStr(LWP2)})
         Me.Close()
     End Sub

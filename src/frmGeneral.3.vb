@@ -453,13 +453,13 @@ Partial Friend Class frmGeneral
 		
 		If Opt_F15.Checked Then Jiban = Val(Text_Jiban.Text) Else Jiban = 1
 		
+		'形状の選択が出ていない階 (2階は3階建てのときだけ、3階は出ない) は 1
+		Keijo(2) = 1
+		Keijo(3) = 1
 		If Htairyoku = 1 Then
 			If Opt_K11.Checked Then Keijo(1) = 1 Else Keijo(1) = 2
-			If FloorCount >= 2 Then
-				If Opt_K21.Checked Then Keijo(2) = 1 Else Keijo(2) = 2
-			End If
 			If FloorCount = 3 Then
-				If Opt_K31.Checked Then Keijo(3) = 1 Else Keijo(3) = 2
+				If Opt_K21.Checked Then Keijo(2) = 1 Else Keijo(2) = 2
 			End If
 		Else
 			Keijo(1) = NGB_Keijo(NGB1_1, NGB1_2, NGB1_3)

@@ -8,6 +8,7 @@ Partial Friend Class frmMain
             f.Close()
         Next
         DataClear()
+        My.Forms.frmGeneral = Nothing
         dlgCommonDialogSave.FileName = ""
         AllFalse()
         MenuFalse()

@@ -468,8 +468,8 @@ X1:
 	End Sub
 	
 	Private Sub Text1_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Text1.Leave
-		
-        KinyuC(BC) = Text1.Text
+		'隠れた後の Leave では BC が既に別の欄を指す
+        If Text1.Visible Then KinyuC(BC) = Text1.Text
 	End Sub
 	
 	Private Sub VScroll1_Change(ByVal newScrollValue As Integer)

@@ -42,27 +42,31 @@ Public Module mDataFile
         IO.File.WriteAllLines(path, lines)
     End Sub
 
-    ''' <summary>Reads a data file; False when the file is not one of ours (the data are left as they were, or cleared when a file of ours is broken).</summary>
+    ''' <summary>Reads a data file; False when the file is not one of ours or is broken (the data are left as they were).</summary>
     Public Function DataRead(ByVal path As String) As Boolean
         Dim lines() As String = IO.File.ReadAllLines(path)
         If lines.Length = 0 OrElse lines(0) <> Mark Then Return False
-        DataClear()
         Try
-            For i As Integer = 1 To lines.Length - 1
-                Dim s As String = lines(i)
-                Dim n As String = s.Substring(0, s.IndexOf("="c))
-                Dim v As String = s.Substring(n.Length + 1).Replace(vbTab, vbCrLf)
-                Dim q As Integer = n.IndexOf("("c)
-                If q < 0 Then
-                    Field(n).SetValue(Nothing, Convert.ChangeType(v, Field(n).FieldType, Inv))
-                Else
-                    Dim a As Array = Field(n.Substring(0, q)).GetValue(Nothing)
-                    Dim idx() As Integer = Array.ConvertAll(n.Substring(q + 1, n.Length - q - 2).Split(","c), Function(t) CInt(t))
-                    a.SetValue(Convert.ChangeType(v, a.GetType().GetElementType(), Inv), idx)
-                End If
+            '1回目は全行が読めるかを確かめるだけ、2回目にデータを書き込む
+            For pass As Integer = 0 To 1
+                If pass = 1 Then DataClear()
+                For i As Integer = 1 To lines.Length - 1
+                    Dim s As String = lines(i)
+                    Dim n As String = s.Substring(0, s.IndexOf("="c))
+                    Dim v As String = s.Substring(n.Length + 1).Replace(vbTab, vbCrLf)
+                    Dim q As Integer = n.IndexOf("("c)
+                    If q < 0 Then
+                        Dim x As Object = Convert.ChangeType(v, Field(n).FieldType, Inv)
+                        If pass = 1 Then Field(n).SetValue(Nothing, x)
+                    Else
+                        Dim a As Array = Field(n.Substring(0, q)).GetValue(Nothing)
+                        Dim idx() As Integer = Array.ConvertAll(n.Substring(q + 1, n.Length - q - 2).Split(","c), Function(t) CInt(t))
+                        Dim x As Object = Convert.ChangeType(v, a.GetType().GetElementType(), Inv)
+                        If pass = 0 Then a.GetValue(idx) Else a.SetValue(x, idx)
+                    End If
+                Next
             Next
         Catch ex As Exception
-            DataClear()
             Return False
         End Try
         Return True

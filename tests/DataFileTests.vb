@@ -41,4 +41,32 @@ Public Class DataFileTests
         Assert.Equal(2S, FloorCount)
     End Sub
 
+    <Fact>
+    Public Sub NewLeavesTheGeneralDialogAsOnTheFirstStart()
+        Dim f = Ellero.My.MyProject.Forms.frmMain
+        f.Show()
+        TableCHK = False
+        Dim g As frmGeneral = Ellero.My.MyProject.Forms.frmGeneral
+        AddHandler g.Shown, Sub()
+                                g.Txt_Hnam.Text = "木造 太郎"
+                                g.CommandOK.PerformClick()
+                            End Sub
+        f.mnuGeneral_Click(f.mnuGeneral, EventArgs.Empty)
+        Assert.Equal("木造 太郎", Homeinfo(0))
+        SaveCHK = True
+        f.mnuFileNew_Click(f.mnuFileNew, EventArgs.Empty)
+        Assert.NotEqual("木造 太郎", Ellero.My.MyProject.Forms.frmGeneral.Txt_Hnam.Text)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub BrokenFileOfOursIsRefusedAndTheDataStay()
+        Dim path As String = IO.Path.GetTempFileName()
+        IO.File.WriteAllLines(path, {"WoodSeismicData 1", "FloorCount=3", "NoSuchField=5"})
+        FloorCount = 2
+        Assert.False(DataRead(path))
+        Assert.Equal(2S, FloorCount)
+        IO.File.Delete(path)
+    End Sub
+
 End Class

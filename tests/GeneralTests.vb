@@ -90,4 +90,21 @@ Public Class GeneralTests
                      New Object() {ProCHK, HouhouCHK, Syunkou, Htairyoku, FloorCount, Omosa, Z, Jiban, Sekisetu, SRC, Area1, Keijo(1), Keijo(2), Setsugou, Kiso, Yuka, Column})
     End Sub
 
+    <Fact>
+    Public Sub TheDetailedMethodKeepsNoShapeFactorFor2FOfTwoStoreys()
+        TableCHK = False
+        Dim frm As New frmGeneral
+        frm.Show()
+        frm.RD1.Checked = True
+        frm.Opt_2F.Checked = True
+        frm.Opt_K11.Checked = True
+        frm.CommandOK.PerformClick()
+        frm = New frmGeneral
+        frm.Show()
+        frm.RD2.Checked = True
+        frm.NGB1_1.Checked = True
+        frm.CommandOK.PerformClick()
+        Assert.Equal({1S, 1S}, {Keijo(1), Keijo(2)})
+    End Sub
+
 End Class

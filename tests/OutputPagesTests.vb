@@ -76,6 +76,29 @@ Public Class OutputPagesTests
     End Sub
 
     <Fact>
+    Public Sub AnEntryStaysInItsBoxWhenAnotherBoxsChoiceIsOpened()
+        Calculate()
+        Dim f As frmOutput = Global.Ellero.My.MyProject.Forms.frmOutput
+        Dim down As MethodInfo = GetType(frmOutput).GetMethod("KekkaPic_MouseDown", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Dim click = Sub(x As Integer, y As Integer)
+                        down.Invoke(f, New Object() {f.KekkaPic(0), New MouseEventArgs(MouseButtons.Left, 1, Twips2Pixels(x), Twips2Pixels(y), 0)})
+                        Application.DoEvents()
+                    End Sub
+        For n As Integer = 2 To PageCount
+            f.CommandNext.PerformClick()
+        Next
+        click(8000, 3000)
+        f.Text1.Text = "本社"
+        click(8000, 5500)
+        f.Text1.Text = "山田"
+        click(6000, 3000)
+        f.OptK(3).Focus()
+        f.OptK(3).Checked = True
+        Application.DoEvents()
+        Assert.Equal({"本社", "山田"}, {KinyuC(0), KinyuC(1)})
+    End Sub
+
+    <Fact>
     Public Sub PrintingGivesThePreviewPagesEachInked()
         Calculate()
         Dim doc As New PrintDocument()
