@@ -51,15 +51,21 @@ Public Class OutputPagesTests
         Next
     End Sub
 
-    <Fact>
-    Public Sub LastPageEntriesAreKeptAndDrawn()
+    ''' <summary>Calculates, turns to the last page and gives a click on it at (x, y) in twips.</summary>
+    Private Shared Function LastPage() As Action(Of Integer, Integer)
         Calculate()
         Dim f As frmOutput = Global.Ellero.My.MyProject.Forms.frmOutput
         Dim down As MethodInfo = GetType(frmOutput).GetMethod("KekkaPic_MouseDown", BindingFlags.NonPublic Or BindingFlags.Instance)
-        Dim click = Sub(x As Integer, y As Integer) down.Invoke(f, New Object() {f.KekkaPic(0), New MouseEventArgs(MouseButtons.Left, 1, Twips2Pixels(x), Twips2Pixels(y), 0)})
         For n As Integer = 2 To PageCount
             f.CommandNext.PerformClick()
         Next
+        Return Sub(x As Integer, y As Integer) down.Invoke(f, New Object() {f.KekkaPic(0), New MouseEventArgs(MouseButtons.Left, 1, Twips2Pixels(x), Twips2Pixels(y), 0)})
+    End Function
+
+    <Fact>
+    Public Sub LastPageEntriesAreKeptAndDrawn()
+        Dim click = LastPage()
+        Dim f As frmOutput = Global.Ellero.My.MyProject.Forms.frmOutput
         click(8000, 5500)
         Assert.True(f.Text1.Visible)
         f.Text1.Text = "山田"
@@ -77,16 +83,8 @@ Public Class OutputPagesTests
 
     <Fact>
     Public Sub AnEntryStaysInItsBoxWhenAnotherBoxsChoiceIsOpened()
-        Calculate()
+        Dim click = LastPage()
         Dim f As frmOutput = Global.Ellero.My.MyProject.Forms.frmOutput
-        Dim down As MethodInfo = GetType(frmOutput).GetMethod("KekkaPic_MouseDown", BindingFlags.NonPublic Or BindingFlags.Instance)
-        Dim click = Sub(x As Integer, y As Integer)
-                        down.Invoke(f, New Object() {f.KekkaPic(0), New MouseEventArgs(MouseButtons.Left, 1, Twips2Pixels(x), Twips2Pixels(y), 0)})
-                        Application.DoEvents()
-                    End Sub
-        For n As Integer = 2 To PageCount
-            f.CommandNext.PerformClick()
-        Next
         click(8000, 3000)
         f.Text1.Text = "本社"
         click(8000, 5500)
