@@ -453,7 +453,7 @@ Partial Friend Class frmGeneral
 		
 		If Opt_F15.Checked Then Jiban = Val(Text_Jiban.Text) Else Jiban = 1
 		
-		'形状の選択が出ていない階 (2階は3階建てのときだけ、3階は出ない) は 1
+		'形状の選択が出ていない階 (1階は平屋のとき、2階は3階建てでないとき、3階はいつも) は 1
 		Keijo(2) = 1
 		Keijo(3) = 1
 		If Htairyoku = 1 Then
@@ -465,6 +465,7 @@ Partial Friend Class frmGeneral
 			Keijo(1) = NGB_Keijo(NGB1_1, NGB1_2, NGB1_3)
 			If FloorCount = 3 Then Keijo(2) = NGB_Keijo(NGB2_1, NGB2_2, NGB2_3)
 		End If
+		If FloorCount = 1 Then Keijo(1) = 1
 		
 		If Opt_snow(1).Checked Then Sekisetu = Val(Text_snow.Text) / 100 Else Sekisetu = 0
 		

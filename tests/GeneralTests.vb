@@ -91,7 +91,7 @@ Public Class GeneralTests
     End Sub
 
     <Fact>
-    Public Sub TheDetailedMethodKeepsNoShapeFactorFor2FOfTwoStoreys()
+    Public Sub AFloorWhoseShapeChoiceIsHiddenKeepsNoShapeFactor()
         TableCHK = False
         Dim frm As New frmGeneral
         frm.Show()
@@ -105,6 +105,12 @@ Public Class GeneralTests
         frm.NGB1_1.Checked = True
         frm.CommandOK.PerformClick()
         Assert.Equal({1S, 1S}, {Keijo(1), Keijo(2)})
+        frm = New frmGeneral
+        frm.Show()
+        frm.NGB1_2.Checked = True
+        frm.Opt_1F.Checked = True
+        frm.CommandOK.PerformClick()
+        Assert.Equal(1S, Keijo(1))
     End Sub
 
 End Class
