@@ -843,10 +843,10 @@ Partial Module Output
 					Heimenjyuushin = 0
 					
 					If l = 0 Then
-						QWix(Kai) = MatomeQWiL / MatomeQWi_area
+						QWix(Kai) = If(MatomeQWi_area = 0, 0, MatomeQWiL / MatomeQWi_area)
 						Heimenjyuushin = QWix(Kai)
 					Else
-						QWiy(Kai) = MatomeQWiL / MatomeQWi_area
+						QWiy(Kai) = If(MatomeQWi_area = 0, 0, MatomeQWiL / MatomeQWi_area)
 						Heimenjyuushin = QWiy(Kai)
 					End If
 					

@@ -25,9 +25,9 @@ Partial Module Output
         Dim l As Double = Math.Abs(s)
         Dim pw2 As Double = 10 ^ l
         If s > 0 Then
-            ' Counts digits after the point; values already this short return unchanged, skipping
-            ' the multiply that could shift them.
-            If Len(CStr(X)) - Len(Left(CStr(X), InStr(CStr(X), "."))) <= s Then
+            ' Counts digits after the point of a plain (not exponent) form; values already this short
+            ' return unchanged, skipping the multiply that could shift them.
+            If InStr(CStr(X), "E") = 0 And Len(CStr(X)) - Len(Left(CStr(X), InStr(CStr(X), "."))) <= s Then
                 RoundDown = X
             Else
                 RoundDown = Int(X * pw2) / pw2

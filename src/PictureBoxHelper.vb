@@ -259,8 +259,10 @@ Public Class PictureBoxHelper
             Dim xx2 As Integer = centerX + size
             Dim yy2 As Integer = centerY + size
 
-            Me.Line(xx1, yy1, xx2, yy2, iColor)
-            Me.Line(xx1, yy2, xx2, yy1, iColor)
+            Win32LinesCurves.MoveToEx(hdc, xx1, yy1, orgPoint)
+            Win32LinesCurves.LineTo(hdc, xx2, yy2)
+            Win32LinesCurves.MoveToEx(hdc, xx1, yy2, orgPoint)
+            Win32LinesCurves.LineTo(hdc, xx2, yy1)
         Catch ex As Exception
         Finally
             If Not IsNothing(acco) Then

@@ -91,6 +91,7 @@ Partial Friend Class frmGeneral
     Private Sub Label14_Click(sender As Object, e As EventArgs) Handles Label14.Click
         Dim object_help3 As New help3
         object_help3.ShowDialog()
+        object_help3.Dispose()
     End Sub
 
 

@@ -100,8 +100,15 @@ Friend Class frmOutput
         Next
 
     End Sub
+    Private WheelDone As Boolean
+    Private Sub WheelEnd()
+        WheelDone = False
+    End Sub
     Private Sub MouseWheelHandling(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
         On Error GoTo X1
+        '親へ回された同じ回転は一度だけ扱う
+        If WheelDone Then Exit Sub
+        WheelDone = True : BeginInvoke(New MethodInvoker(AddressOf WheelEnd))
         Dim scrollSec As Double = VScroll1.Value
 
         Dim w1 As Integer
@@ -464,7 +471,7 @@ X1:
 	Private Sub Text1_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Text1.TextChanged
 		
         KinyuC(BC) = Text1.Text
-        SaveCHK = False
+        If Text1.Focused Then SaveCHK = False '欄を開いて書き込んだだけでは変えない
 	End Sub
 	
 	Private Sub Text1_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Text1.Leave

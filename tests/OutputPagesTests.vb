@@ -49,6 +49,11 @@ Public Class OutputPagesTests
         For n As Short = 0 To CShort(PageCount - 1)
             Assert.True(HasInk(Global.Ellero.My.MyProject.Forms.frmOutput.KekkaPic(n).Image), "page " & n)
         Next
+        ' one notch of the wheel, sent to the page's frame, scrolls once though it passes on to the parents
+        Dim f As frmOutput = Global.Ellero.My.MyProject.Forms.frmOutput
+        Dim top As Integer = f.VScroll1.Value
+        GetType(Control).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.Pic, {Message.Create(f.Pic.Handle, &H20A, New IntPtr(-120 << 16), IntPtr.Zero)})
+        Assert.Equal(top + 100, f.VScroll1.Value)
     End Sub
 
     ''' <summary>Calculates, turns to the last page and gives a click on it at (x, y) in twips.</summary>
