@@ -77,7 +77,7 @@ Partial Module Output
                 My.Application.Info.Version.Major & j.StringHolder.GetString(2117, 1879049485, "¸") &
                 My.Application.Info.Version.Minor & j.StringHolder.GetString(2118, 1879049485, "¸") &
                 My.Application.Info.Version.Revision & j.StringHolder.GetString(2119, 1879066546, "　第") &
-                CStr(PP) & j.StringHolder.GetString(2058, 1879066541, "頁"))
+                PP & j.StringHolder.GetString(2058, 1879066541, "頁"))
             s = CStr(Now)
             .CurrentX = 10764 - .TextWidth(s)
             .CurrentY = 600

@@ -31,7 +31,7 @@ Partial Module Output
             j.StringHolder.GetString(2118, 1879049485, "¸") &
             My.Application.Info.Version.Revision &
             j.StringHolder.GetString(2119, 1879066546,
-            "　第") & CStr(PP) & _
+            "　第") & PP & _
                      j.StringHolder.GetString(2058, 1879066541,
             "頁"))
             PPList = CStr(Now)

@@ -75,7 +75,7 @@ Partial Module Output
             .SetFont()
             .CurrentX = 684
             .CurrentY = 600
-            Pr.Print("≸≕≔∀∃∅∇∞≠≑≗∋∋∕∝∞≩∥∳" & CStr(My.Application.Info.Version.Major) & "¸" & CStr(My.Application.Info.Version.Minor) & "¸" & CStr(My.Application.Info.Version.Revision) & "" & CStr(PP))
+            Pr.Print("≸≕≔∀∃∅∇∞≠≑≗∋∋∕∝∞≩∥∳" & My.Application.Info.Version.Major & "¸" & My.Application.Info.Version.Minor & "¸" & My.Application.Info.Version.Revision & "" & PP)
             s = CStr(Now)
             .CurrentX = 10764 - .TextWidth(s)
             .CurrentY = 600

@@ -140,11 +140,11 @@ Public Class PictureBoxHelper
     End Sub
 
     Public Sub Line(ByVal x1 As Single, ByVal y1 As Single, ByVal x2 As Single, ByVal y2 As Single)
-        Me.Line(x1, y1, x2, y2, CLng(Me.GetForeColor))
+        Me.Line(x1, y1, x2, y2, Me.GetForeColor)
     End Sub
 
     Public Sub LineTo(ByVal endX As Single, ByVal endY As Single)
-        Me.LineTo(endX, endY, CLng(Me.GetForeColor))
+        Me.LineTo(endX, endY, Me.GetForeColor)
     End Sub
 
     Public Sub LineTo(ByVal endX As Single, ByVal endY As Single, ByVal iColor As Long)
@@ -159,7 +159,7 @@ Public Class PictureBoxHelper
     End Sub
 
     Public Sub LineRelativeTo(ByVal x1 As Single, ByVal y1 As Single, ByVal x2 As Single, ByVal y2 As Single)
-        Me.LineRelativeTo(x1, y1, x2, y2, CLng(GetForeColor()))
+        Me.LineRelativeTo(x1, y1, x2, y2, GetForeColor())
     End Sub
 
     Private Sub Rectangle(ByVal hdc As IntPtr, ByVal x1 As Single, ByVal y1 As Single, ByVal x2 As Single, ByVal y2 As Single, ByVal iColor As Long)
@@ -192,7 +192,7 @@ Public Class PictureBoxHelper
     End Sub
 
     Public Sub Rectangle(ByVal x1 As Single, ByVal y1 As Single, ByVal x2 As Single, ByVal y2 As Single)
-        Me.Rectangle(x1, y1, x2, y2, CLng(GetForeColor()))
+        Me.Rectangle(x1, y1, x2, y2, GetForeColor())
     End Sub
 
     Public Sub RectangleTo(ByVal x1 As Single, ByVal y1 As Single, ByVal x2 As Single, ByVal y2 As Single, ByVal iColor As Long)
@@ -334,7 +334,7 @@ Public Class PictureBoxHelper
 
 
         If Me.FillStyle = GDIConst.FillStyleType.vbFSSolid Then
-            Return New AttachedBrush(handle, Win32Brush.CreateColorBrush(CLng(Me.FillColor)))
+            Return New AttachedBrush(handle, Win32Brush.CreateColorBrush(Me.FillColor))
         End If
         Return New AttachedBrush(handle, Win32Brush.CreateNullBrush)
     End Function

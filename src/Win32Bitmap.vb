@@ -1,5 +1,5 @@
 Imports System.Runtime.InteropServices
-Imports System.Runtime.Interopservices.Marshal
+Imports System.Runtime.InteropServices.Marshal
 
 Public Module Win32Bitmap
     ''' <summary>

@@ -1,4 +1,4 @@
-Imports System.Runtime.Interopservices.Marshal
+Imports System.Runtime.InteropServices.Marshal
 
 Public Module Win32PaintDraw
     ''' <summary>

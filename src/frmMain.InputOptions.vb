@@ -12,7 +12,7 @@ Partial Friend Class frmMain
         'UPGRADE_WARNING: On Error ステートメントが見つかりました。メソッド内で on error を使用する場合、'デフォルトのエラー処理の範囲を変更します。 詳しくは、'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="24EAF422-30D0-4171-92D8-DA43A856FBAE"' をクリックしてください。
         On Error Resume Next
         If ActiveMdiChild.Text = "WEE2013" Or ActiveMdiChild.Text = "ELLERO" Or ActiveMdiChild.Text = "WEE2011" Then
-            CType(腰壁の入力, System.Windows.Forms.ToolStripButton).Checked = False
+            腰壁の入力.Checked = False
             Exit Sub
         End If
         'UPGRADE_WARNING: On Error ステートメントが見つかりました。メソッド内で on error を使用する場合、'デフォルトのエラー処理の範囲を変更します。 詳しくは、'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="24EAF422-30D0-4171-92D8-DA43A856FBAE"' をクリックしてください。
@@ -24,7 +24,7 @@ Partial Friend Class frmMain
                     Call FrameInput()
                     Toolbar1.Visible = True
                     OLEWall.Visible = True
-                    CType(腰壁の入力, System.Windows.Forms.ToolStripButton).Checked = True
+                    腰壁の入力.Checked = True
                     mnumakeTWall.Checked = True
                     FrameCol.Visible = True
                     FrameTWall.Visible = True
@@ -34,11 +34,11 @@ Partial Friend Class frmMain
                     Call AllFalse()
                 End If
             Else
-                CType(腰壁の入力, System.Windows.Forms.ToolStripButton).Checked = False
+                腰壁の入力.Checked = False
                 mnumakeTWall.Checked = False
             End If
         Else
-            CType(腰壁の入力, System.Windows.Forms.ToolStripButton).Checked = False
+            腰壁の入力.Checked = False
             mnumakeTWall.Checked = False
         End If
         SaveCHK = False
