@@ -11,34 +11,29 @@ Partial Module Output
         Dim nKai As Integer = FloorCount
         Dim v As Integer
         Dim Pts() As mCalc.Vec
-        Dim MaxX, MaxY, MinX, MinY As Double
+        Dim MaxY, MinX As Double
         Dim pIdx As Integer
-        Dim PtX, RelX, PtY, RelY As Double
+        Dim PtX, PtY As Double
         Dim Grav As mCalc.Vec
         Dim Row2, Y1, Y2, Y3, RowsCnt, FloorN As Integer
         Dim Fb, BaseArea, Fa As Single
         Dim Ratio1, Ratio2 As Double
-        Dim FloorArea, ShapeCoef, UnitQ, QrVal As Single
+        Dim FloorArea, ShapeCoef, UnitQ As Single
         Dim HdrOfs, PrintY As Integer
         Dim UnitW1, UnitW2 As Single
-        Dim LineX1, LineX2, LineY As Single
         Dim Wt, MomX, MomY, CenX, CenY As Double
         Dim LnLeft, LnRight, LnY As Single
         Dim WtA, WtB, WtC, WtD, MomA, MomB, MomC, MomD, MomAY, MomBY, MomCY, MomDY, WtSum, MomSum As Double
 
         For v = FirstKai To FloorCount
             Pts = New mCalc.Vec(OutPCou(v)) {}
-            MaxX = OutArea(FirstKai, 1, 0) / 480.0F * Mod_mm
             MaxY = OutArea(FirstKai, 1, 1) / 480.0F * Mod_mm
             MinX = OutArea(FirstKai, 0, 0) / 480.0F * Mod_mm
-            MinY = OutArea(FirstKai, 0, 1) / 480.0F * Mod_mm
             For pIdx = 1 To OutPCou(v)
                 PtX = OutPoint(v, 0, pIdx) / 480.0F * Mod_mm
-                RelX = PtX - MinX
-                Pts(pIdx).X = RelX
+                Pts(pIdx).X = PtX - MinX
                 PtY = OutPoint(v, 1, pIdx) / 480.0F * Mod_mm
-                RelY = MaxY - PtY
-                Pts(pIdx).Y = RelY
+                Pts(pIdx).Y = MaxY - PtY
             Next
             If Pts.Length >= 2 Then
                 Grav = Calc.CalGravity(Pts)
@@ -339,8 +334,7 @@ Partial Module Output
                                         ShapeCoef = 1.0F
                                     End If
                                     UnitQ = Qy(FloorCount, Kai, Omosa) + Qs
-                                    QrVal = FloorArea * UnitQ * Fa * Fb * Z * Jiban * ShapeCoef * SRC
-                                    Qr(0, Kai, 0) = QrVal
+                                    Qr(0, Kai, 0) = FloorArea * UnitQ * Fa * Fb * Z * Jiban * ShapeCoef * SRC
                                     s = Format(Fa, "")
                                 Else
                                     s = ""
@@ -788,9 +782,6 @@ Partial Module Output
                 End Select
                 Select Case FloorCount
                     Case 1
-                        LineX1 = 1224
-                        LineX2 = 11484
-                        LineY = 989 + (Row + 1) * RowH
                         s = "攗"
                         .CurrentY = CInt(989 + Row * RowH + RowH / 2 - .TextHeight(s) / 2)
                         .CurrentX = CInt(1512 - .TextWidth(s) / 2)
@@ -1907,8 +1898,7 @@ Partial Module Output
                         .CurrentY = CInt(989 + Row * RowH + RowH / 2 - .TextHeight(s) / 2)
                         .CurrentX = CInt(7884 - .TextWidth(s) / 2)
                         Pr.Print(s)
-                        Dim MomR As Double = WtR * (GX(2) / 1000)
-                        s = Format(MomR, ChrW(&HE4C5) & ChrW(&HE4D8) & ChrW(&HE4C7) & ChrW(&HE4C8))
+                        s = Format(WtR * (GX(2) / 1000), ChrW(&HE4C5) & ChrW(&HE4D8) & ChrW(&HE4C7) & ChrW(&HE4C8))
                         .CurrentY = CInt(989 + Row * RowH + RowH / 2 - .TextHeight(s) / 2)
                         .CurrentX = 9684 - .TextWidth(s)
                         Pr.Print(s)
@@ -2005,8 +1995,6 @@ Partial Module Output
                             Pr.Print(s)
                             Coef = Val(CoefStr)
                             WtQ = UnitW2 * Coef * AreaA(0, 2, 0)
-                            Dim AreaTmp As Double = AreaA(0, 2, 0)
-                            Dim WtTmp As Double = UnitW1 * AreaTmp
                             s = Format(WtQ, ChrW(&HE4C5) & ChrW(&HE4D8) & ChrW(&HE4C7) & ChrW(&HE4C8))
                             .CurrentY = CInt(989 + (Row + 2) * RowH + RowH / 2 - .TextHeight(s) / 2)
                             .CurrentX = 6444 - .TextWidth(s)

@@ -7,7 +7,6 @@ Partial Module Output
 	
 	Public Sub Page5(ByVal PP As Integer, ByVal PKind As Integer)
 		
-		Dim YL As Single
 		Dim j As Integer
 		Dim i As Integer
 		Dim ESymb As String
@@ -19,7 +18,6 @@ Partial Module Output
 		Dim m As Integer
 		Dim f As Integer
 		Dim t As Integer
-		Dim KumiawaseKeta As Integer
 		
 		Dim WC As Integer
 		
@@ -371,8 +369,7 @@ Partial Module Output
 							pch.CurrentX = 2574
 							pch.Print(S)
 							pch.CurrentY = gh + WC * LineH + 55
-							YL = AWinfo(1, m, Kai, l, k)
-							S = Format$(YL, (StringHolder.GetString(2642, 1879058768, ChrW(&HE4C5) & ChrW(&HE4D8) & ChrW(&HE4C7) & ChrW(&HE4C8))))
+							S = Format$(AWinfo(1, m, Kai, l, k), (StringHolder.GetString(2642, 1879058768, ChrW(&HE4C5) & ChrW(&HE4D8) & ChrW(&HE4C7) & ChrW(&HE4C8))))
 							pch.CurrentX = 3924 - pch.TextWidth(S)
 							pch.Print(S)
 							pch.CurrentY = gh + WC * LineH + 55
@@ -582,10 +579,6 @@ Partial Module Output
 			Next 
 		Else
 			'必要壁量算出用　'
-			Dim WPw(FloorCount) As Double
-			Dim WPe(FloorCount) As Double
-			Dim WP(FloorCount) As Double
-			Dim Eccentricity(FloorCount) As Double
 			Dim QWix(FloorCount) As Double
 			Dim QWiy(FloorCount) As Double
 			
@@ -593,14 +586,10 @@ Partial Module Output
 				Dim P1 As Double
 				P1 = 0
 				'portal frame areaを求める　'
-				Dim AWLx As Double
 				Dim AWLy As Double
 				Dim AWRx As Double
-				Dim AWRy As Double
-				AWLx = OutArea(FirstKai, 1, 0) / 480 * Mod_mm
 				AWLy = OutArea(FirstKai, 1, 1) / 480 * Mod_mm
 				AWRx = OutArea(FirstKai, 0, 0) / 480 * Mod_mm
-				AWRy = OutArea(FirstKai, 0, 1) / 480 * Mod_mm
 				
 				
 				If WC + 1 > GyouMax Then
@@ -653,8 +642,7 @@ Partial Module Output
 					
 					
 					For m = 1 To 3
-						KumiawaseKeta = AWcount(m, Kai, l)
-						For k = 1 To KumiawaseKeta
+						For k = 1 To AWcount(m, Kai, l)
 							Dim Enbukei As Integer
 							Enbukei = AWinfo(0, m, Kai, l, k)
 							
@@ -704,10 +692,8 @@ Partial Module Output
 									KazuYoko = AWLy - WallLine(Kai, 1, Enbukei) / 480 * Mod_mm
 									KazuTate = AWLy - WallLine(Kai, 3, Enbukei) / 480 * Mod_mm
 									'平均値の算定'
-									Dim EEnzan As Double
-									EEnzan = (KazuYoko + KazuTate) / 2
 									
-									FukuinoWaMatomeEnbukei(tekisuu) = EEnzan
+									FukuinoWaMatomeEnbukei(tekisuu) = (KazuYoko + KazuTate) / 2
 								Else
 									
 									Dim KazuYoko As Double
@@ -715,10 +701,8 @@ Partial Module Output
 									KazuYoko = WallLine(Kai, 0, Enbukei) / 480 * Mod_mm - AWRx
 									KazuTate = WallLine(Kai, 2, Enbukei) / 480 * Mod_mm - AWRx
 									'平均値の算定'
-									Dim EEnzan As Double
-									EEnzan = (KazuYoko + KazuTate) / 2
 									
-									FukuinoWaMatomeEnbukei(tekisuu) = EEnzan
+									FukuinoWaMatomeEnbukei(tekisuu) = (KazuYoko + KazuTate) / 2
 									
 									
 								End If
@@ -862,14 +846,6 @@ Partial Module Output
 						Dim wara As Double
 						wara = FukuinoWaMatomewara(t)
 						
-						Dim QL As Double
-						QL = Length1 - Heimenjyuushin
-						
-						Dim QLL As Double
-						QLL = QL ^ 2
-						
-						Dim QL1 As Double
-						QL1 = wara * QL
 						QWiL1(t) = wara * (Length1 - Heimenjyuushin) ^ 2
 						MatomeQWiLL = MatomeQWiLL + QWiL1(t)
 					Next 

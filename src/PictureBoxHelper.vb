@@ -213,7 +213,6 @@ Public Class PictureBoxHelper
         Try
             acco = New AttachedPen(hdc, _DrawStyle, _DrawWidth, iColor)
             accob = CreateFillBrush(hdc)
-            Dim orgPoint As New W32POINT
             Dim x1 As Integer = centerX - size
             Dim y1 As Integer = centerY - size
             Win32FilledShapes.Ellipse(hdc, x1, y1, centerX + size, centerY + size)
@@ -290,7 +289,6 @@ Public Class PictureBoxHelper
         Try
             acco = New AttachedPen(hdc, _DrawStyle, _DrawWidth, iColor)
             accob = CreateFillBrush(hdc)
-            Dim orgPoint As New W32POINT
             Dim x1 As Integer = centerX - size
             Dim y1 As Integer = centerY - size
             Win32FilledShapes.Ellipse(hdc, x1, y1, centerX + size, centerY + size)

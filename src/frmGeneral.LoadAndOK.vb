@@ -750,10 +750,8 @@ Partial Friend Class frmGeneral
     
     Private Sub Opt_snow_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
         If eventSender.Checked Then
-			Dim s As String
-			s = _Opt_snow_1.Text
 			
-			Select Case s
+			Select Case _Opt_snow_1.Text
 				Case eventSender.Text
 					Text_snow.Visible = True
 					_Label3_1.Visible = True

@@ -101,9 +101,8 @@ Partial Friend Class frmGeneral
         NGB2_3.Checked = False
         If RD2.Checked And Opt_3F.Checked = True Then
             Dim b As Boolean = CType(sender, RadioButton).Checked
-            Dim rdoName As String = CType(sender, RadioButton).Name
 
-            Select Case rdoName
+            Select Case CType(sender, RadioButton).Name
                 Case "NGB1_1"
                     NGB2_1.Checked = b
 

@@ -109,7 +109,6 @@ Friend Class frmOutput
         '親へ回された同じ回転は一度だけ扱う
         If WheelDone Then Exit Sub
         WheelDone = True : BeginInvoke(New MethodInvoker(AddressOf WheelEnd))
-        Dim scrollSec As Double = VScroll1.Value
 
         Dim w1 As Integer
         w1 = If(e.Delta > 0, 1, -1)
@@ -143,7 +142,6 @@ X1:
     End Sub
 
     Public Sub r_set()
-        Dim MaxV As Double
         Dim I As Short
         Dim rate As Short
         If PageNo < PageCount Then
@@ -219,7 +217,6 @@ X1:
     End Sub
     Private Sub frmOutput_Resize(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Resize
 
-        Dim w As Double
         Dim I As Short
         Dim rate As Short
         '-------------------------------------------------------------------
@@ -312,8 +309,6 @@ X1:
 	End Sub
 	
 	Private Sub KekkaPic_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles KekkaPic.MouseDown
-        Dim Button As Short = CShort(eventArgs.Button \ &H100000)
-        Dim Shift As Short = System.Windows.Forms.Control.ModifierKeys \ &H10000
         Dim X As Single = Pixels2Twips(eventArgs.X)
         Dim Y As Single = Pixels2Twips(eventArgs.Y)
         Dim I As Short = KekkaPic.GetIndex(eventSender)

@@ -7,9 +7,8 @@ Friend NotInheritable Class frmSplash1
         StartPosition = FormStartPosition.CenterScreen
         ClientSize = New Size(400, 220)
         BackColor = Color.White
-        Dim l As New Label With {.Dock = DockStyle.Fill, .TextAlign = ContentAlignment.MiddleCenter, .Font = New Font(Font.FontFamily, 14),
-            .Text = My.Application.Info.Title & vbCrLf & "Version " & My.Application.Info.Version.ToString}
-        Controls.Add(l)
+        Controls.Add(New Label With {.Dock = DockStyle.Fill, .TextAlign = ContentAlignment.MiddleCenter, .Font = New Font(Font.FontFamily, 14),
+            .Text = My.Application.Info.Title & vbCrLf & "Version " & My.Application.Info.Version.ToString})
     End Sub
 
 End Class

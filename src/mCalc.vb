@@ -6,8 +6,7 @@ Public Class mCalc
     End Structure
 
     Public Function Area(ByVal a As Vec, ByVal b As Vec, ByVal c As Vec) As Double
-        Dim s As Double = ((b.X - a.X) * (c.Y - a.Y) - (b.Y - a.Y) * (c.X - a.X)) / 2.0
-        Return s
+        Return ((b.X - a.X) * (c.Y - a.Y) - (b.Y - a.Y) * (c.X - a.X)) / 2.0
     End Function
 
     Public Function CalGravity(ByVal p() As Vec) As Vec
@@ -17,7 +16,7 @@ Public Class mCalc
         Dim n As Integer = p.Length
 
         Dim pp0 As Vec, pp1 As Vec, pp2 As Vec
-        Dim sum As Double
+        Dim triArea As Double
         Dim t As Vec
         t.X = 0
         t.Y = 0
@@ -29,10 +28,10 @@ Public Class mCalc
         For i As Integer = 2 To n - 1
             pp2.X = p(i).X
             pp2.Y = p(i).Y
-            sum = Area(pp0, pp1, pp2)
-            t.X += sum * (pp0.X + pp1.X + pp2.X) / 3.0
-            t.Y += sum * (pp0.Y + pp1.Y + pp2.Y) / 3.0
-            total += sum
+            triArea = Area(pp0, pp1, pp2)
+            t.X += triArea * (pp0.X + pp1.X + pp2.X) / 3.0
+            t.Y += triArea * (pp0.Y + pp1.Y + pp2.Y) / 3.0
+            total += triArea
             pp1 = pp2
         Next
         s.X = t.X / total
