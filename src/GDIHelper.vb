@@ -23,7 +23,7 @@ Public Class GDIHelper
             End Using
         End If
         mBitmap = CType(mSource.PictureBox.Image, Bitmap)
-        If src.DrawMode = 10 Then
+        If src.DrawMode = BinaryRasterOpMode.R2_NOTXORPEN Then
             mGraphic = Graphics.FromHwnd(p.Handle)
         Else
             mGraphic = Graphics.FromImage(mBitmap)
@@ -43,7 +43,7 @@ Public Class GDIHelper
                     mGraphic.Dispose()
                     mGraphic = Nothing
                 End If
-                If (mSource.DrawMode = 13) Then 'vbCopyPen
+                If (mSource.DrawMode = BinaryRasterOpMode.R2_COPYPEN) Then 'vbCopyPen
                     mSource.PictureBox.Image = mBitmap
                 End If
             End If

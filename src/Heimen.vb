@@ -80,11 +80,11 @@ Friend Class Heimen
             Exit Sub
         End If
         HeimenPic.Refresh()
-        HeimenDraw.DrawMode = 10
+        HeimenDraw.DrawMode = BinaryRasterOpMode.R2_NOTXORPEN
         HeimenDraw.DrawWidth = 1
         HeimenDraw.DrawStyle = 0
         HeimenDraw.Line(x, y, Math.Round(Pixels2Twips(e.X) / 480) * 480, Math.Round(Pixels2Twips(e.Y) / 480) * 480, 0)
-        HeimenDraw.DrawMode = 13
+        HeimenDraw.DrawMode = BinaryRasterOpMode.R2_COPYPEN
     End Sub
 
     '外周: 角を順にクリックし、最初の角で閉じる (最初の点を最後にもう一度記録)
@@ -158,11 +158,11 @@ Friend Class Heimen
                 My.Forms.frmMain.OptionCol(ColLine(GKai, 2, i)).Checked = True
                 ChangeIndex = i
                 ChangeInput = True
-                HeimenDraw.DrawMode = 10
+                HeimenDraw.DrawMode = BinaryRasterOpMode.R2_NOTXORPEN
                 HeimenDraw.DrawWidth = 2
-                HeimenDraw.FillStyle = 1
+                HeimenDraw.FillStyle = GDIConst.FillStyleType.vbFSTransparent
                 HeimenDraw.Circle(x, y, 120, ColorTranslator.ToOle(Color.Red))
-                HeimenDraw.DrawMode = 13
+                HeimenDraw.DrawMode = BinaryRasterOpMode.R2_COPYPEN
                 Exit Sub
             End If
         Next
@@ -256,11 +256,11 @@ Friend Class Heimen
     '選択した線を赤で示す (画面のみ)
     Private Sub Mark(ByVal x1 As Single, ByVal y1 As Single, ByVal x2 As Single, ByVal y2 As Single)
         HeimenPic.Refresh()
-        HeimenDraw.DrawMode = 10
+        HeimenDraw.DrawMode = BinaryRasterOpMode.R2_NOTXORPEN
         HeimenDraw.DrawWidth = 3
         HeimenDraw.DrawStyle = 0
         HeimenDraw.Line(x1, y1, x2, y2, ColorTranslator.ToOle(Color.Red))
-        HeimenDraw.DrawMode = 13
+        HeimenDraw.DrawMode = BinaryRasterOpMode.R2_COPYPEN
     End Sub
 
 End Class

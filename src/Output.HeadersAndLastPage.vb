@@ -24,9 +24,9 @@ Partial Module Output
             .DrawWidth = thick
             .DrawStyle = 0
             .FillColor = 14737632
-            .FillStyle = 0
+            .FillStyle = GDIConst.FillStyleType.vbFSSolid
             pch.Rectangle2(cols(0), y, cols(cols.Length - 1) - cols(0), LineH, 0, Dummy)
-            .FillStyle = 1
+            .FillStyle = GDIConst.FillStyleType.vbFSTransparent
             .FontSize = 9
             .FontBold = False
             .SetFont()
@@ -97,9 +97,9 @@ Partial Module Output
                 y = CInt(989 + (firstRow(BC) - 1) * 360)
                 .DrawWidth = If(kind = 0, 1, LWP1)
                 .FillColor = 14737632
-                .FillStyle = 0
+                .FillStyle = GDIConst.FillStyleType.vbFSSolid
                 obj.Rectangle2(684, y, 10080, 360, 0, Dummy)
-                .FillStyle = 1
+                .FillStyle = GDIConst.FillStyleType.vbFSTransparent
                 obj.Rectangle2(684, y, 10080, (nOpt(BC) + 1) * 360, 0, Dummy)
                 obj.Line2(5484, y, 0, (nOpt(BC) + 1) * 360, 0)
                 obj.Line2(6444, y, 0, (nOpt(BC) + 1) * 360, 0)
@@ -121,17 +121,17 @@ Partial Module Output
                     obj.Print("区分" & StrConv(CStr(K), VbStrConv.Wide))
                     If KinyuB(BC) = K Then
                         .FillColor = 0
-                        .FillStyle = 0
+                        .FillStyle = GDIConst.FillStyleType.vbFSSolid
                         obj.Circle(5964, y + 180, 80, 0)
-                        .FillStyle = 1
+                        .FillStyle = GDIConst.FillStyleType.vbFSTransparent
                     End If
                 Next
                 PageLastPrintDocument(CShort(textRows(BC) * 360 \ 270), 6504, CShort(989 + firstRow(BC) * 360 + 45), KinyuC(BC), obj)
             Next
             .FillColor = 14737632
-            .FillStyle = 0
+            .FillStyle = GDIConst.FillStyleType.vbFSSolid
             obj.Rectangle2(684, 13013, 10080, 360, 0, Dummy)
-            .FillStyle = 1
+            .FillStyle = GDIConst.FillStyleType.vbFSTransparent
             obj.Rectangle2(684, 13013, 10080, 1296, 0, Dummy)
             .CurrentX = 804
             .CurrentY = 13073

@@ -92,10 +92,10 @@ Partial Module Output
             .DrawWidth = ThickW
             .DrawStyle = 0
             .FillColor = 14737632
-            .FillStyle = 0
+            .FillStyle = GDIConst.FillStyleType.vbFSSolid
             Pr.Rectangle2(684, 989 + Row * RowH, 10080, RowH, Dummy)
             .FillColor = 16777215
-            .FillStyle = 1
+            .FillStyle = GDIConst.FillStyleType.vbFSTransparent
             Pr.Rectangle2(684, 989 + Row * RowH, 10080, ((FloorCount - FirstKai) + 2) * RowH, 0, Dummy)
             Row2 = Row + 1
             If Htairyoku = 1 Then
@@ -422,10 +422,10 @@ Partial Module Output
             .DrawWidth = ThickW
             .DrawStyle = 0
             .FillColor = 14737632
-            .FillStyle = 0
+            .FillStyle = GDIConst.FillStyleType.vbFSSolid
             Pr.Rectangle2(684, 989 + Row * RowH, 10080, RowH, Dummy)
             .FillColor = 16777215
-            .FillStyle = 1
+            .FillStyle = GDIConst.FillStyleType.vbFSTransparent
             Y1 = 989 + Row * RowH + RowH
             Y2 = 0
             Y3 = 0
@@ -631,28 +631,28 @@ Partial Module Output
                         .DrawWidth = ThickW
                         .DrawStyle = 0
                         .FillColor = 14737632
-                        .FillStyle = 0
+                        .FillStyle = GDIConst.FillStyleType.vbFSSolid
                         Pr.Rectangle2(684, 989 + (Row + HdrOfs + 1) * RowH, 10080, RowH, Dummy)
                         .FillColor = 16777215
-                        .FillStyle = 1
+                        .FillStyle = GDIConst.FillStyleType.vbFSTransparent
                     Case 2
                         HdrOfs = 4
                         .DrawWidth = ThickW
                         .DrawStyle = 0
                         .FillColor = 14737632
-                        .FillStyle = 0
+                        .FillStyle = GDIConst.FillStyleType.vbFSSolid
                         Pr.Rectangle2(684, 989 + (Row + HdrOfs + 1) * RowH, 10080, RowH, Dummy)
                         .FillColor = 16777215
-                        .FillStyle = 1
+                        .FillStyle = GDIConst.FillStyleType.vbFSTransparent
                     Case 3
                         HdrOfs = 8
                         .DrawWidth = ThickW
                         .DrawStyle = 0
                         .FillColor = 14737632
-                        .FillStyle = 0
+                        .FillStyle = GDIConst.FillStyleType.vbFSSolid
                         Pr.Rectangle2(684, 989 + (Row + HdrOfs + 1) * RowH, 10080, RowH, Dummy)
                         .FillColor = 16777215
-                        .FillStyle = 1
+                        .FillStyle = GDIConst.FillStyleType.vbFSTransparent
                 End Select
                 Y2 = 989 + (Row + HdrOfs) * RowH + RowH
                 Pr.Line2(1224, 989 + Row * RowH, 0, RowsCnt * RowH, 0)

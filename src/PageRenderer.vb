@@ -16,7 +16,7 @@ Public MustInherit Class PageRenderer
     Private cx, cy As Single
     Private dWidth As Integer = 1
     Private dStyle As Integer
-    Private fStyle As Short = 1
+    Private fStyle As Short = GDIConst.FillStyleType.vbFSTransparent
     Private fColor As Long
     Protected Shared ReadOnly TextFormat As StringFormat = MakeTextFormat()
 
@@ -199,7 +199,7 @@ Public MustInherit Class PageRenderer
 
     ''' <summary>Corners (x1, y1), (x2, y2); filled with FillColor when FillStyle is 0.</summary>
     Public Sub Rectangle(ByVal x1 As Single, ByVal y1 As Single, ByVal x2 As Single, ByVal y2 As Single, ByVal iColor As Long, ByVal B As Object) Implements IPrint.Rectangle
-        Dim w As Integer = dWidth, st As Integer = dStyle, fill As Boolean = (fStyle = 0), fc As Color = ColorTranslator.FromOle(CInt(fColor))
+        Dim w As Integer = dWidth, st As Integer = dStyle, fill As Boolean = (fStyle = GDIConst.FillStyleType.vbFSSolid), fc As Color = ColorTranslator.FromOle(CInt(fColor))
         Dim r As New RectangleF(Math.Min(x1, x2), Math.Min(y1, y2), Math.Abs(x2 - x1), Math.Abs(y2 - y1))
         Draw(Sub(g)
                  If fill Then
@@ -229,7 +229,7 @@ Public MustInherit Class PageRenderer
 
     ''' <summary>A circle of radius size (as PictureBoxHelper.Circle).</summary>
     Public Sub Circle(ByVal x As Single, ByVal y As Single, ByVal size As Single, ByVal iColor As Long) Implements IPrint.Circle
-        Dim w As Integer = dWidth, st As Integer = dStyle, fill As Boolean = (fStyle = 0), fc As Color = ColorTranslator.FromOle(CInt(fColor))
+        Dim w As Integer = dWidth, st As Integer = dStyle, fill As Boolean = (fStyle = GDIConst.FillStyleType.vbFSSolid), fc As Color = ColorTranslator.FromOle(CInt(fColor))
         Draw(Sub(g)
                  If fill Then
                      Using br As New SolidBrush(fc)

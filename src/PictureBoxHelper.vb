@@ -28,10 +28,10 @@ Public Class PictureBoxHelper
 
 #End Region
 
-    Private _DrawMode As Integer = 13
+    Private _DrawMode As Integer = BinaryRasterOpMode.R2_COPYPEN
     Private _DrawWidth As Integer = 1
     Public _DrawStyle As Integer
-    Public _FillStyle As Integer = 1
+    Public _FillStyle As Integer = GDIConst.FillStyleType.vbFSTransparent
     Public _FillColor As Integer = ColorTranslator.ToOle(Color.Black)
     Public _PictureBox As PictureBox
 

@@ -11,7 +11,7 @@ Friend Class Rekka
             CheckR(index).Visible = True
         Else
             CheckR(index).Visible = False
-            CheckR(index).CheckState = 0
+            CheckR(index).CheckState = CheckState.Unchecked
         End If
         For i = 1 To 13
             If Check(i).CheckState = CheckState.Checked Then

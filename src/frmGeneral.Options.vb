@@ -50,7 +50,7 @@ Partial Friend Class frmGeneral
 	End Sub
     Sub SCC_Click()
         If Htairyoku = 1 Then
-            If CheckSRC.CheckState = 1 Then
+            If CheckSRC.CheckState = CheckState.Checked Then
                 Frame_1F.Visible = False
                 Frame1.Visible = False
             ElseIf Opt_1F.Checked = 1 Then
@@ -59,7 +59,7 @@ Partial Friend Class frmGeneral
                 Frame1.Visible = True
             End If
         Else
-            If CheckSRC.CheckState = 1 Then
+            If CheckSRC.CheckState = CheckState.Checked Then
                 NGB1.Visible = False
                 Frame1.Visible = False
                 Frame_1F.Visible = False
@@ -70,11 +70,11 @@ Partial Friend Class frmGeneral
             End If
         End If
 
-        If CheckSRC.CheckState = 1 And Opt_2F.Checked = True Then
+        If CheckSRC.CheckState = CheckState.Checked And Opt_2F.Checked = True Then
             Label19.Visible = False
             Label20.Visible = False
         End If
-        If CheckSRC.CheckState = 0 Then
+        If CheckSRC.CheckState = CheckState.Unchecked Then
             Label19.Visible = False
             Label20.Visible = False
         End If
@@ -93,7 +93,7 @@ Partial Friend Class frmGeneral
             lbl_area1_2.Visible = False
         Else
             If Htairyoku = 1 Then
-                If CheckSRC.CheckState = 1 Then
+                If CheckSRC.CheckState = CheckState.Checked Then
                     Frame_1F.Visible = False
                     Frame1.Visible = False
                 ElseIf Opt_1F.Checked = 1 Then
@@ -106,7 +106,7 @@ Partial Friend Class frmGeneral
                 lbl_area1_1.Visible = False
                 lbl_area1_2.Visible = False
             Else
-                If CheckSRC.CheckState = 1 Then
+                If CheckSRC.CheckState = CheckState.Checked Then
                     NGB1.Visible = False
                     Frame1.Visible = False
                     Frame_1F.Visible = False
@@ -127,11 +127,11 @@ Partial Friend Class frmGeneral
                 End If
             End If
 
-            If CheckSRC.CheckState = 1 And Opt_2F.Checked = True Then
+            If CheckSRC.CheckState = CheckState.Checked And Opt_2F.Checked = True Then
                 Label19.Visible = False
                 Label20.Visible = False
             End If
-            If CheckSRC.CheckState = 0 Then
+            If CheckSRC.CheckState = CheckState.Unchecked Then
                 Label19.Visible = False
                 Label20.Visible = False
             End If

@@ -8,9 +8,9 @@ Partial Friend Class frmMain
 
     Private Sub Sinline(ByVal Kai As Integer, ByVal i As Integer, ByRef BX As Short, ByRef BY As Short, ByRef EX As Short, ByRef EY As Short)
 
-        frmFloor(Kai).HeimenDraw.DrawMode = 10
+        frmFloor(Kai).HeimenDraw.DrawMode = BinaryRasterOpMode.R2_NOTXORPEN
         'white box
-        frmFloor(Kai).HeimenDraw.FillStyle = System.Drawing.Drawing2D.FillMode.Alternate
+        frmFloor(Kai).HeimenDraw.FillStyle = GDIConst.FillStyleType.vbFSSolid
         BX = WallLine(Kai, 0, i)
         BY = WallLine(Kai, 1, i)
         EX = WallLine(Kai, 2, i)
@@ -24,8 +24,8 @@ Partial Friend Class frmMain
         frmFloor(Kai).HeimenDraw.Line(BX, BY, EX, EY, System.Drawing.ColorTranslator.ToOle(System.Drawing.Color.White))
         '                        白く塗る
         'black line
-        frmFloor(Kai).HeimenDraw.DrawMode = 13
-        frmFloor(Kai).HeimenDraw.FillStyle = System.Drawing.Drawing2D.FillMode.Alternate
+        frmFloor(Kai).HeimenDraw.DrawMode = BinaryRasterOpMode.R2_COPYPEN
+        frmFloor(Kai).HeimenDraw.FillStyle = GDIConst.FillStyleType.vbFSSolid
         frmFloor(Kai).HeimenDraw.DrawWidth = 5
         frmFloor(Kai).HeimenDraw.Line(BX, BY, EX, EY, System.Drawing.ColorTranslator.ToOle(System.Drawing.Color.Black))
         frmFloor(Kai).LN(i).BackColor = System.Drawing.Color.White '白色にする。

@@ -140,18 +140,18 @@ L0:
                 Dim y As Short = ColLine(GKai, 1, ChangeIndex)
                 With frmFloor(GKai)
                     If ColLine(GKai, 17, ChangeIndex) = -1 Then
-                        .HeimenDraw.DrawMode = 10
+                        .HeimenDraw.DrawMode = BinaryRasterOpMode.R2_NOTXORPEN
                         .HeimenDraw.DrawWidth = 1
                         .HeimenDraw.DrawStyle = 6
-                        .HeimenDraw.FillStyle = 1
+                        .HeimenDraw.FillStyle = GDIConst.FillStyleType.vbFSTransparent
                         .HeimenDraw.Circle(x, y, 95, System.Drawing.ColorTranslator.ToOle(System.Drawing.Color.Black))
-                        .HeimenDraw.DrawMode = 13
+                        .HeimenDraw.DrawMode = BinaryRasterOpMode.R2_COPYPEN
                     End If
                     Select Case ColSize
                         Case 0 '外柱無し
                             .HeimenDraw.DrawWidth = 2
                             .HeimenDraw.DrawStyle = 6
-                            .HeimenDraw.FillStyle = 0
+                            .HeimenDraw.FillStyle = GDIConst.FillStyleType.vbFSSolid
                             .HeimenDraw.FillColor = System.Drawing.ColorTranslator.ToOle(System.Drawing.Color.White)
                             .HeimenDraw.Rectangle(x - 60, y - 60, x + 60, y + 60, System.Drawing.ColorTranslator.ToOle(System.Drawing.Color.White))
                             .HeimenDraw.Line(x - 60, y - 60, x + 60, y + 60, System.Drawing.ColorTranslator.ToOle(System.Drawing.Color.Black))
@@ -160,31 +160,31 @@ L0:
                         Case 1 '土間仕舞
                             .HeimenDraw.DrawWidth = 2
                             .HeimenDraw.DrawStyle = 6
-                            .HeimenDraw.FillStyle = 0
+                            .HeimenDraw.FillStyle = GDIConst.FillStyleType.vbFSSolid
                             .HeimenDraw.FillColor = System.Drawing.ColorTranslator.ToOle(System.Drawing.Color.White)
                             .HeimenDraw.Rectangle(x - 60, y - 60, x + 60, y + 60, System.Drawing.ColorTranslator.ToOle(System.Drawing.Color.White))
 
-                            .HeimenDraw.FillStyle = 1
+                            .HeimenDraw.FillStyle = GDIConst.FillStyleType.vbFSTransparent
                             .HeimenDraw.Rectangle(x - 60, y - 60, x + 60, y + 60, System.Drawing.ColorTranslator.ToOle(System.Drawing.Color.Black))
                         Case 2 '柱
                             .HeimenDraw.DrawWidth = 2
                             .HeimenDraw.DrawStyle = 6
-                            .HeimenDraw.FillStyle = 0
+                            .HeimenDraw.FillStyle = GDIConst.FillStyleType.vbFSSolid
                             .HeimenDraw.FillColor = System.Drawing.ColorTranslator.ToOle(System.Drawing.Color.White)
                             .HeimenDraw.Rectangle(x - 60, y - 60, x + 60, y + 60, System.Drawing.ColorTranslator.ToOle(System.Drawing.Color.White))
-                            .HeimenDraw.FillStyle = 1
+                            .HeimenDraw.FillStyle = GDIConst.FillStyleType.vbFSTransparent
                             .HeimenDraw.Rectangle(x - 60, y - 60, x + 60, y + 60, System.Drawing.ColorTranslator.ToOle(System.Drawing.Color.Black))
                             .HeimenDraw.DrawWidth = 2
                             .HeimenDraw.Circle(x, y, 22, System.Drawing.ColorTranslator.ToOle(System.Drawing.Color.Black))
                         Case 3 '洋室仕舞
                             .HeimenDraw.DrawWidth = 2
                             .HeimenDraw.DrawStyle = 6
-                            .HeimenDraw.FillStyle = 0
+                            .HeimenDraw.FillStyle = GDIConst.FillStyleType.vbFSSolid
                             .HeimenDraw.FillColor = System.Drawing.ColorTranslator.ToOle(System.Drawing.Color.White)
                             .HeimenDraw.Rectangle(x - 60, y - 60, x + 60, y + 60, System.Drawing.ColorTranslator.ToOle(System.Drawing.Color.White))
 
                             .HeimenDraw.FillColor = System.Drawing.ColorTranslator.ToOle(System.Drawing.Color.Black)
-                            .HeimenDraw.FillStyle = 1
+                            .HeimenDraw.FillStyle = GDIConst.FillStyleType.vbFSTransparent
 
                             .HeimenDraw.Rectangle(x - 60, y - 60, x + 60, y + 60, System.Drawing.ColorTranslator.ToOle(System.Drawing.Color.Black))
                             .HeimenDraw.Line(x - 60, y - 60, x + 60, y + 60, System.Drawing.ColorTranslator.ToOle(System.Drawing.Color.Black))
@@ -192,27 +192,27 @@ L0:
                         Case 4 '洋風仕舞（洋）
                             .HeimenDraw.DrawWidth = 2
                             .HeimenDraw.DrawStyle = 6
-                            .HeimenDraw.FillStyle = 0
+                            .HeimenDraw.FillStyle = GDIConst.FillStyleType.vbFSSolid
                             .HeimenDraw.FillColor = System.Drawing.ColorTranslator.ToOle(System.Drawing.Color.White)
                             .HeimenDraw.Rectangle(x - 60, y - 60, x + 60, y + 60, System.Drawing.ColorTranslator.ToOle(System.Drawing.Color.White))
                             .HeimenDraw.FillColor = &HC0C0C0
-                            .HeimenDraw.FillStyle = 0
+                            .HeimenDraw.FillStyle = GDIConst.FillStyleType.vbFSSolid
                             .HeimenDraw.Rectangle(x - 60, y - 60, x + 60, y + 60, System.Drawing.ColorTranslator.ToOle(System.Drawing.Color.Black))
                         Case 5 '洋風仕舞（和）
                             .HeimenDraw.DrawWidth = 2
                             .HeimenDraw.DrawStyle = 6
-                            .HeimenDraw.FillStyle = 0
+                            .HeimenDraw.FillStyle = GDIConst.FillStyleType.vbFSSolid
                             .HeimenDraw.FillColor = System.Drawing.ColorTranslator.ToOle(System.Drawing.Color.White)
                             .HeimenDraw.Rectangle(x - 60, y - 60, x + 60, y + 60, System.Drawing.ColorTranslator.ToOle(System.Drawing.Color.White))
                             .HeimenDraw.FillColor = System.Drawing.ColorTranslator.ToOle(System.Drawing.Color.Black)
-                            .HeimenDraw.FillStyle = 0
+                            .HeimenDraw.FillStyle = GDIConst.FillStyleType.vbFSSolid
                             .HeimenDraw.Rectangle(x - 60, y - 60, x + 60, y + 60, System.Drawing.ColorTranslator.ToOle(System.Drawing.Color.Black))
                     End Select
 
                     '新用印表示の場合
                     If SinHo Then
                         .HeimenDraw.DrawWidth = 1 '枠線1mm
-                        .HeimenDraw.FillStyle = 1
+                        .HeimenDraw.FillStyle = GDIConst.FillStyleType.vbFSTransparent
                         .HeimenDraw.Circle(x, y, 95, System.Drawing.ColorTranslator.ToOle(System.Drawing.Color.Black))
                     End If
                     ColLine(GKai, 2, ChangeIndex) = ColSize
@@ -262,7 +262,7 @@ L0:
                 no = GKai
                 Index = ChangeIndex
                 With frmFloor(no)
-                    .HeimenDraw.DrawMode = 10
+                    .HeimenDraw.DrawMode = BinaryRasterOpMode.R2_NOTXORPEN
                     .HeimenDraw.DrawWidth = 5
                     .HeimenDraw.DrawStyle = 0
                     Dim x1, x2, y1 As Object
@@ -276,7 +276,7 @@ L0:
                     'UPGRADE_WARNING: オブジェクト y2 の下限を設定できません。 詳しくは、'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="B68FB4EF-2E0E-4AAA-BB1B-E46716810CAD"' をクリックしてください。
                     y2 = TWallLine(no, 3, Index)
                     .HeimenDraw.Line(x1, y1, x2, y2, &H80000002)
-                    .HeimenDraw.DrawMode = 13
+                    .HeimenDraw.DrawMode = BinaryRasterOpMode.R2_COPYPEN
                     .HeimenDraw.Line(x1, y1, x2, y2, &H80000002)
 
                     If SinHo Then

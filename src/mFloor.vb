@@ -15,7 +15,7 @@ Public Module mFloor
         Dim F As Heimen = My.Forms.frmMain.frmFloor(GKai)
         If F Is Nothing OrElse F.IsDisposed Then Exit Sub
         With F.HeimenDraw
-            .DrawMode = 13
+            .DrawMode = BinaryRasterOpMode.R2_COPYPEN
             .DrawWidth = 1
             .DrawStyle = 0
             For k As Integer = 0 To Heimen.PlanX
@@ -78,7 +78,7 @@ Public Module mFloor
     '外周の辺 n-1 .. n
     Public Sub OutShow(ByVal Kai As Integer, ByVal n As Integer)
         With My.Forms.frmMain.frmFloor(Kai).HeimenDraw
-            .DrawMode = 13
+            .DrawMode = BinaryRasterOpMode.R2_COPYPEN
             .DrawWidth = 2
             .DrawStyle = 0
             .Line(OutPoint(Kai, 0, n - 1), OutPoint(Kai, 1, n - 1), OutPoint(Kai, 0, n), OutPoint(Kai, 1, n), ColorTranslator.ToOle(Color.Blue))
@@ -90,7 +90,7 @@ Public Module mFloor
         Dim x1 As Single = WallLine(Kai, 0, i), y1 As Single = WallLine(Kai, 1, i)
         Dim x2 As Single = WallLine(Kai, 2, i), y2 As Single = WallLine(Kai, 3, i)
         With My.Forms.frmMain.frmFloor(Kai)
-            .HeimenDraw.DrawMode = 13
+            .HeimenDraw.DrawMode = BinaryRasterOpMode.R2_COPYPEN
             .HeimenDraw.DrawStyle = 0
             .HeimenDraw.DrawWidth = 5
             .HeimenDraw.Line(x1, y1, x2, y2, ColorTranslator.ToOle(Color.Black))
@@ -114,7 +114,7 @@ Public Module mFloor
         Dim x2 As Single = TWallLine(Kai, 2, i), y2 As Single = TWallLine(Kai, 3, i)
         Dim Size As Integer = TWallLine(Kai, 4, i) Mod 10
         With My.Forms.frmMain.frmFloor(Kai)
-            .HeimenDraw.DrawMode = 13
+            .HeimenDraw.DrawMode = BinaryRasterOpMode.R2_COPYPEN
             .HeimenDraw.DrawStyle = 0
             .HeimenDraw.DrawWidth = 5
             .HeimenDraw.Line(x1, y1, x2, y2, &H80000002)
@@ -127,15 +127,15 @@ Public Module mFloor
         Dim x As Single = ColLine(Kai, 0, i), y As Single = ColLine(Kai, 1, i)
         Dim Black As Integer = ColorTranslator.ToOle(Color.Black)
         With My.Forms.frmMain.frmFloor(Kai).HeimenDraw
-            .DrawMode = 13
+            .DrawMode = BinaryRasterOpMode.R2_COPYPEN
             .DrawWidth = 2
             .DrawStyle = 6
-            .FillStyle = 0
+            .FillStyle = GDIConst.FillStyleType.vbFSSolid
             .FillColor = ColorTranslator.ToOle(Color.White)
             .Rectangle(x - 60, y - 60, x + 60, y + 60, ColorTranslator.ToOle(Color.White))
             Select Case ColLine(Kai, 2, i)
                 Case 1, 2, 3
-                    .FillStyle = 1
+                    .FillStyle = GDIConst.FillStyleType.vbFSTransparent
                 Case 4
                     .FillColor = &HC0C0C0
                 Case 5
@@ -146,7 +146,7 @@ Public Module mFloor
                 .Line(x - 60, y - 60, x + 60, y + 60, Black)
                 .Line(x + 60, y - 60, x - 60, y + 60, Black)
             End If
-            .FillStyle = 1
+            .FillStyle = GDIConst.FillStyleType.vbFSTransparent
             If ColLine(Kai, 2, i) = 2 Then .Circle(x, y, 22, Black)
             If ColLine(Kai, 17, i) = -1 Then
                 .DrawWidth = 1
