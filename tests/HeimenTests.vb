@@ -2,10 +2,11 @@ Imports System.Drawing
 
 Public Class HeimenTests
 
-    ''' <summary>The main window loaded as the program loads it, floor kai open and active, its plan empty.</summary>
+    ''' <summary>The main window loaded as the program loads it, method 1 (no marks), floor kai open and active, its plan empty.</summary>
     Private Shared Function OpenFloor(ByVal kai As Integer) As Heimen
         Dim m As frmMain = Global.Ellero.My.MyProject.Forms.frmMain
         If Not m.Visible Then m.Show()
+        ProCHK = 0 : SinHo = False
         OutPCou(kai) = 0 : OutCheck(kai) = False : OutLineCou(kai) = 0
         WallCou(kai) = 0 : WallCheck(kai) = False : ColCou(kai) = 0 : TWallCou(kai) = 0
         ChangeInput = False
