@@ -1,16 +1,16 @@
 Partial Module Output
 
     ''' <summary>The header row of Page5's grid for Htairyoku 1, at row WC; columns as its rows draw them.</summary>
-    Private Sub HeaderPrint(ByRef pch As IPrint, ByVal WC As Short, ByVal LineH As Short, ByVal fontlinewidth As Short, ByVal printfont As Short, ByVal PKind As Integer)
-        HeaderRow(pch, WC, LineH, fontlinewidth, printfont,
+    Private Sub HeaderPrint(ByRef pch As IPrint, ByVal WC As Short, ByVal LineH As Short, ByVal ThickW As Short, ByVal ThinW As Short, ByVal PKind As Integer)
+        HeaderRow(pch, WC, LineH, ThickW, ThinW,
                   New Integer() {684, 1224, 1764, 2304, 3204, 4104, 4464, 5364, 5724, 6624, 6984, 7884, 8784, 9684, 10584},
                   New String() {"階", "方向", "区分", "記号", "基準耐力", "", "低減係数", "", "長さ", "", "耐力", "無開口", "有開口", "合計"},
                   New Integer() {2304, 9684})
     End Sub
 
     ''' <summary>The header row of Page5's grids for Htairyoku 2; Midashi names the axis of the distances.</summary>
-    Private Sub HeaderPrint2(ByRef pch As IPrint, ByVal WC As Short, ByVal LineH As Short, ByVal fontlinewidth As Short, ByVal printfont As Short, ByVal Midashi As String, ByVal PKind As Integer)
-        HeaderRow(pch, WC, LineH, fontlinewidth, printfont,
+    Private Sub HeaderPrint2(ByRef pch As IPrint, ByVal WC As Short, ByVal LineH As Short, ByVal ThickW As Short, ByVal ThinW As Short, ByVal Midashi As String, ByVal PKind As Integer)
+        HeaderRow(pch, WC, LineH, ThickW, ThinW,
                   New Integer() {684, 1224, 1764, 2664, 3564, 3924, 4824, 5184, 6084, 6444, 7344, 8064, 8784, 9324, 10584},
                   New String() {"階", "方向", "記号", "基準耐力", "", "低減係数", "", "長さ", "", "耐力", "距離" & Midashi, "積", "中心", "ねじり"},
                   New Integer() {})

@@ -160,10 +160,10 @@ Partial Module Output
 
 	Private Sub Hanreisub2(ByRef Obj As IPrint, ByRef Gyo As Short, ByVal GyoSpace As Short)
 		
-		Dim ObjB As Object
+		Dim Dummy As Object
 		Dim k As Integer
 		
-		ObjB = Nothing
+		Dummy = Nothing
 		
 		With Obj
             .FontName = StringHolder.GetString(2561, 1879050683, "")
@@ -198,15 +198,15 @@ Partial Module Output
 
                     Dim LEFTMARGIN As Single = 1524
                     Dim RIGHTMARGIN As Single = 4044
-                    Dim LINETOP As Single = 2154
+                    Dim DIVIDERX As Single = 2154
                     Dim BOXTOP As Single = 989 + (Gyo - 1) * GyoSpace - 50
                     Dim BOXBOTTOM As Single = 989 + (Gyo + 2) * GyoSpace - 50
                     Dim LINE1 As Single = 989 + Gyo * GyoSpace - 50
                     Dim LINE2 As Single = 989 + (Gyo + 1) * GyoSpace - 50
-                    Obj.Rectangle2(LEFTMARGIN, BOXTOP, RIGHTMARGIN - LEFTMARGIN, BOXBOTTOM - BOXTOP, 0, ObjB)
+                    Obj.Rectangle2(LEFTMARGIN, BOXTOP, RIGHTMARGIN - LEFTMARGIN, BOXBOTTOM - BOXTOP, 0, Dummy)
                     Obj.Line2(LEFTMARGIN, LINE1, RIGHTMARGIN - LEFTMARGIN, 0, 0)
                     Obj.Line2(LEFTMARGIN, LINE2, RIGHTMARGIN - LEFTMARGIN, 0, 0)
-                    Obj.Line2(LINETOP, BOXTOP, 0, BOXBOTTOM - BOXTOP, 0)
+                    Obj.Line2(DIVIDERX, BOXTOP, 0, BOXBOTTOM - BOXTOP, 0)
                 Case 3
                     Obj.CurrentX = 1629
                     Obj.CurrentY = 989 + (Gyo - 1) * GyoSpace

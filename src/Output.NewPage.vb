@@ -1,6 +1,6 @@
 Partial Module Output
 
-    Private Sub GosubNewPageSub(ByRef PP As Short, ByRef PKind As Short, ByRef obj As IPrint, ByVal PPList As String, ByRef Gyo As Short)
+    Private Sub GosubNewPageSub(ByRef PP As Short, ByRef PKind As Short, ByRef obj As IPrint, ByVal dateText As String, ByRef Gyo As Short)
 
         PageNo += 1
         PP = PageNo
@@ -34,10 +34,10 @@ Partial Module Output
             "　第") & PP & _
                      j.StringHolder.GetString(2058, 1879066541,
             "頁"))
-            PPList = CStr(Now)
-            .CurrentX = 10764 - .TextWidth(PPList)
+            dateText = CStr(Now)
+            .CurrentX = 10764 - .TextWidth(dateText)
             .CurrentY = 600
-            obj.Print(PPList)
+            obj.Print(dateText)
             .FontItalic = False
             .FontName = j.StringHolder.GetString(2120, 1879050683,
             "ＭＳ 明朝")

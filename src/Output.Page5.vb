@@ -34,17 +34,17 @@ Partial Module Output
 		
 		Dim pch As IPrint = Nothing
 		
-		Dim printfont As Integer
-		Dim fontlinewidth As Integer
+		Dim ThinW As Integer
+		Dim ThickW As Integer
 		
 		If PKind = 0 Then
 			pch = New PreviewRenderer(frmOutput.KekkaPic(PP))
-			printfont = 1
-			fontlinewidth = 2
+			ThinW = 1
+			ThickW = 2
 		ElseIf PKind = 1 Then 
 			pch = New PrintRenderer
-			printfont = LWP1
-			fontlinewidth = LWP2
+			ThinW = LWP1
+			ThickW = LWP2
 		End If
 		
 		
@@ -287,7 +287,7 @@ Partial Module Output
 		End With
 		
 		If Htairyoku = 1 Then
-			Call HeaderPrint(pch, CShort(WC), CShort(LineH), CShort(fontlinewidth), CShort(printfont), PKind)
+			Call HeaderPrint(pch, CShort(WC), CShort(LineH), CShort(ThickW), CShort(ThinW), PKind)
 			WC = WC + 1
 			For Kai = FirstKai To FloorCount
 				For l = 0 To 1
@@ -307,12 +307,12 @@ Partial Module Output
 							
 							If WC > GyouMax Then
 								Call GosubNewPageSub(PP, PKind, pch, S, WC)
-								Call HeaderPrint(pch, CShort(WC), CShort(LineH), CShort(fontlinewidth), CShort(printfont), PKind)
+								Call HeaderPrint(pch, CShort(WC), CShort(LineH), CShort(ThickW), CShort(ThinW), PKind)
 								WC = WC + 1
 							End If
 							
 							'罫線
-							pch.DrawWidth = fontlinewidth
+							pch.DrawWidth = ThickW
 							pch.DrawStyle = 0
 							
 							Call pch.Line2(684, gh + WC * LineH, 0, LineH, &H0)
@@ -320,7 +320,7 @@ Partial Module Output
 							Call pch.Line2(9684, gh + WC * LineH, 0, LineH, &H0)
 							Call pch.Line2(10584, gh + WC * LineH, 0, LineH, &H0)
 							
-							pch.DrawWidth = printfont
+							pch.DrawWidth = ThinW
 							pch.DrawStyle = 0
 							Call pch.Line2(1224, gh + WC * LineH, 0, LineH, &H0)
 							Call pch.Line2(1764, gh + WC * LineH, 0, LineH, &H0)
@@ -414,11 +414,11 @@ Partial Module Output
 									S = Format$(AWP(m, Kai, l), (StringHolder.GetString(2654, 1879058768, ChrW(&HE4C5) & ChrW(&HE4D8) & ChrW(&HE4C7) & ChrW(&HE4C8))))
 									pch.CurrentX = 10494 - pch.TextWidth(S)
 									pch.Print(S)
-									pch.DrawWidth = fontlinewidth
+									pch.DrawWidth = ThickW
 									pch.DrawStyle = 0
 									Call pch.Line2(1764, gh + (WC + 1) * LineH, 8820, 0, &H0)
 								Else
-									pch.DrawWidth = fontlinewidth
+									pch.DrawWidth = ThickW
 									pch.DrawStyle = 0
 									Call pch.Line2(2304, gh + (WC + 1) * LineH, 5580, 0, &H0)
 								End If
@@ -429,18 +429,18 @@ Partial Module Output
 							For k = 1 To ACcount(m, Kai, l)
 								If WC > GyouMax Then
 									Call GosubNewPageSub(PP, PKind, pch, S, WC)
-									Call HeaderPrint(pch, CShort(WC), CShort(LineH), CShort(fontlinewidth), CShort(printfont), PKind)
+									Call HeaderPrint(pch, CShort(WC), CShort(LineH), CShort(ThickW), CShort(ThinW), PKind)
 									WC = WC + 1
 								End If
 								'罫線  '
 								
-								pch.DrawWidth = fontlinewidth
+								pch.DrawWidth = ThickW
 								pch.DrawStyle = 0
 								pch.Line2(684, gh + WC * LineH, 0, LineH, &H0)
 								pch.Line2(2304, gh + WC * LineH, 0, LineH, &H0)
 								pch.Line2(9684, gh + WC * LineH, 0, LineH, &H0)
 								pch.Line2(10584, gh + WC * LineH, 0, LineH, &H0)
-								pch.DrawWidth = printfont
+								pch.DrawWidth = ThinW
 								pch.DrawStyle = 0
 								pch.Line2(1224, gh + WC * LineH, 0, LineH, &H0)
 								pch.Line2(1764, gh + WC * LineH, 0, LineH, &H0)
@@ -536,7 +536,7 @@ Partial Module Output
 									S = Format$(AWP(m, Kai, l), (StringHolder.GetString(2676, 1879058768, ChrW(&HE4C5) & ChrW(&HE4D8) & ChrW(&HE4C7) & ChrW(&HE4C8))))
 									pch.CurrentX = 10494 - pch.TextWidth(S)
 									pch.Print(S)
-									pch.DrawWidth = fontlinewidth
+									pch.DrawWidth = ThickW
 									pch.DrawStyle = 0
 									Call pch.Line2(1764, gh + (WC + 1) * LineH, 8820, 0, &H0)
 								End If
@@ -560,7 +560,7 @@ Partial Module Output
 					S = Format$(AWP(0, Kai, l), (StringHolder.GetString(2680, 1879058768, ChrW(&HE4C5) & ChrW(&HE4D8) & ChrW(&HE4C7) & ChrW(&HE4C8))))
 					pch.CurrentX = 10494 - pch.TextWidth(S)
 					pch.Print(S)
-					pch.DrawWidth = fontlinewidth
+					pch.DrawWidth = ThickW
 					pch.DrawStyle = 0
 					Call pch.Line2(684, gh + (WC + 1) * LineH, 9900, 0, &H0)
 					'罫線  '
@@ -568,7 +568,7 @@ Partial Module Output
 					Call pch.Line2(2304, gh + WC * LineH, 0, LineH, &H0)
 					Call pch.Line2(9684, gh + WC * LineH, 0, LineH, &H0)
 					Call pch.Line2(10584, gh + WC * LineH, 0, LineH, &H0)
-					pch.DrawWidth = printfont
+					pch.DrawWidth = ThinW
 					pch.DrawStyle = 0
 					Call pch.Line2(1224, gh + WC * LineH, 0, LineH, &H0)
 					Call pch.Line2(1764, gh + WC * LineH, 0, LineH, &H0)
@@ -594,10 +594,10 @@ Partial Module Output
 				
 				If WC + 1 > GyouMax Then
 					Call GosubNewPageSub(PP, PKind, pch, S, WC)
-					Call HeaderPrint2(pch, CShort(WC), CShort(LineH), CShort(fontlinewidth), CShort(printfont), StringHolder.GetString(2681, 1879064364, "ᠢ"), PKind)
+					Call HeaderPrint2(pch, CShort(WC), CShort(LineH), CShort(ThickW), CShort(ThinW), StringHolder.GetString(2681, 1879064364, "ᠢ"), PKind)
 					WC = WC + 1
 				Else
-					Call HeaderPrint2(pch, CShort(WC), CShort(LineH), CShort(fontlinewidth), CShort(printfont), StringHolder.GetString(2682, 1879064364, "ᠢ"), PKind)
+					Call HeaderPrint2(pch, CShort(WC), CShort(LineH), CShort(ThickW), CShort(ThinW), StringHolder.GetString(2682, 1879064364, "ᠢ"), PKind)
 					WC = WC + 1
 				End If
 				
@@ -613,10 +613,10 @@ Partial Module Output
 							
 							If WC + 1 > GyouMax Then
 								Call GosubNewPageSub(PP, PKind, pch, S, WC)
-								Call HeaderPrint2(pch, CShort(WC), CShort(LineH), CShort(fontlinewidth), CShort(printfont), StringHolder.GetString(2684, 1879064360, "톿"), PKind)
+								Call HeaderPrint2(pch, CShort(WC), CShort(LineH), CShort(ThickW), CShort(ThinW), StringHolder.GetString(2684, 1879064360, "톿"), PKind)
 								WC = WC + 1
 							Else
-								Call HeaderPrint2(pch, CShort(WC), CShort(LineH), CShort(fontlinewidth), CShort(printfont), StringHolder.GetString(2685, 1879064360, "톿"), PKind)
+								Call HeaderPrint2(pch, CShort(WC), CShort(LineH), CShort(ThickW), CShort(ThinW), StringHolder.GetString(2685, 1879064360, "톿"), PKind)
 								WC = WC + 1
 							End If
 							
@@ -687,22 +687,22 @@ Partial Module Output
 								
 								ReDim Preserve FukuinoWaMatomeEnbukei(tekisuu)
 								If l = 0 Then
-									Dim KazuYoko As Double
-									Dim KazuTate As Double
-									KazuYoko = AWLy - WallLine(Kai, 1, Enbukei) / 480 * Mod_mm
-									KazuTate = AWLy - WallLine(Kai, 3, Enbukei) / 480 * Mod_mm
+									Dim StartDist As Double
+									Dim EndDist As Double
+									StartDist = AWLy - WallLine(Kai, 1, Enbukei) / 480 * Mod_mm
+									EndDist = AWLy - WallLine(Kai, 3, Enbukei) / 480 * Mod_mm
 									'平均値の算定'
 									
-									FukuinoWaMatomeEnbukei(tekisuu) = (KazuYoko + KazuTate) / 2
+									FukuinoWaMatomeEnbukei(tekisuu) = (StartDist + EndDist) / 2
 								Else
 									
-									Dim KazuYoko As Double
-									Dim KazuTate As Double
-									KazuYoko = WallLine(Kai, 0, Enbukei) / 480 * Mod_mm - AWRx
-									KazuTate = WallLine(Kai, 2, Enbukei) / 480 * Mod_mm - AWRx
+									Dim StartDist As Double
+									Dim EndDist As Double
+									StartDist = WallLine(Kai, 0, Enbukei) / 480 * Mod_mm - AWRx
+									EndDist = WallLine(Kai, 2, Enbukei) / 480 * Mod_mm - AWRx
 									'平均値の算定'
 									
-									FukuinoWaMatomeEnbukei(tekisuu) = (KazuYoko + KazuTate) / 2
+									FukuinoWaMatomeEnbukei(tekisuu) = (StartDist + EndDist) / 2
 									
 									
 								End If
@@ -864,12 +864,12 @@ Partial Module Output
 					
 					'罫線
 					For t = 0 To FukuinoWaSikkake.Length - 1
-						pch.DrawWidth = fontlinewidth
+						pch.DrawWidth = ThickW
 						pch.DrawStyle = 0
 						Call pch.Line2(684, gh + WC * LineH, 0, LineH, &H0)
 						Call pch.Line2(10584, gh + WC * LineH, 0, LineH, &H0)
 						
-						pch.DrawWidth = printfont
+						pch.DrawWidth = ThinW
 						pch.DrawStyle = 0
 						Call pch.Line2(1224, gh + WC * LineH, 0, LineH, &H0)
 						Call pch.Line2(1764, gh + WC * LineH, 0, LineH, &H0)
@@ -972,7 +972,7 @@ Partial Module Output
 									MidashiMoji = StringHolder.GetString(2706, 1879064360, "톿")
 								End If
 								
-								Call HeaderPrint2(pch, CShort(WC), CShort(LineH), CShort(fontlinewidth), CShort(printfont), MidashiMoji, PKind)
+								Call HeaderPrint2(pch, CShort(WC), CShort(LineH), CShort(ThickW), CShort(ThinW), MidashiMoji, PKind)
 								WC = WC + 1
 								Select Case l
 									Case 0
@@ -1067,7 +1067,7 @@ Partial Module Output
 									MidashiMoji = StringHolder.GetString(2725, 1879064360, "톿")
 								End If
 								
-								Call HeaderPrint2(pch, CShort(WC), CShort(LineH), CShort(fontlinewidth), CShort(printfont), MidashiMoji, PKind)
+								Call HeaderPrint2(pch, CShort(WC), CShort(LineH), CShort(ThickW), CShort(ThinW), MidashiMoji, PKind)
 								WC = WC + 1
 								Select Case l
 									Case 0
@@ -1099,7 +1099,7 @@ Partial Module Output
 							MidashiMoji = StringHolder.GetString(2730, 1879064360, "톿")
 						End If
 						
-						Call HeaderPrint2(pch, CShort(WC), CShort(LineH), CShort(fontlinewidth), CShort(printfont), MidashiMoji, PKind)
+						Call HeaderPrint2(pch, CShort(WC), CShort(LineH), CShort(ThickW), CShort(ThinW), MidashiMoji, PKind)
 						WC = WC + 1
 						Select Case l
 							Case 0
@@ -1187,7 +1187,7 @@ Partial Module Output
 					
 					
 					'外周罫線
-					pch.DrawWidth = fontlinewidth
+					pch.DrawWidth = ThickW
 					pch.DrawStyle = 0
 					Call pch.Line2(684, gh + (WC + 3) * LineH, 9900, 0, &H0)
 					Call pch.Line2(684, gh + WC * LineH, 0, LineH, &H0)
@@ -1195,7 +1195,7 @@ Partial Module Output
 					
 					
 					'内部罫線
-					pch.DrawWidth = printfont
+					pch.DrawWidth = ThinW
 					pch.DrawStyle = 0
 					Call pch.Line2(8784, gh + WC * LineH, 1260, 0, &H0)
 					Call pch.Line2(1224, gh + WC * LineH, 0, LineH, &H0)
@@ -1207,13 +1207,13 @@ Partial Module Output
 					Call pch.Line2(8784, gh + WC * LineH, 0, LineH, &H0)
 					Call pch.Line2(9324, gh + WC * LineH, 0, LineH, &H0)
 					WC = WC + 1
-					pch.DrawWidth = fontlinewidth
+					pch.DrawWidth = ThickW
 					pch.DrawStyle = 0
 					
 					Call pch.Line2(684, gh + WC * LineH, 0, LineH, &H0)
 					Call pch.Line2(10584, gh + WC * LineH, 0, LineH, &H0)
 					'内部罫線
-					pch.DrawWidth = printfont
+					pch.DrawWidth = ThinW
 					pch.DrawStyle = 0
 					Call pch.Line2(5184, gh + WC * LineH, 1260, 0, &H0)
 					Call pch.Line2(1224, gh + WC * LineH, 0, LineH, &H0)
@@ -1226,12 +1226,12 @@ Partial Module Output
 					Call pch.Line2(8784, gh + WC * LineH, 0, LineH, &H0)
 					Call pch.Line2(9324, gh + WC * LineH, 0, LineH, &H0)
 					WC = WC + 1
-					pch.DrawWidth = fontlinewidth
+					pch.DrawWidth = ThickW
 					pch.DrawStyle = 0
 					Call pch.Line2(684, gh + WC * LineH, 0, LineH, &H0)
 					Call pch.Line2(10584, gh + WC * LineH, 0, LineH, &H0)
 					'内部罫線
-					pch.DrawWidth = printfont
+					pch.DrawWidth = ThinW
 					pch.DrawStyle = 0
 					Call pch.Line2(5184, gh + WC * LineH, 1260, 0, &H0)
 					Call pch.Line2(1224, gh + WC * LineH, 0, LineH, &H0)
@@ -1246,7 +1246,7 @@ Partial Module Output
 					WC = WC + 1
 					If WC > GyouMax Then
 						Call GosubNewPageSub(PP, PKind, pch, S, WC)
-						Call HeaderPrint2(pch, CShort(WC), CShort(LineH), CShort(fontlinewidth), CShort(printfont), StringHolder.GetString(2747, 1879064360, "톿"), PKind)
+						Call HeaderPrint2(pch, CShort(WC), CShort(LineH), CShort(ThickW), CShort(ThinW), StringHolder.GetString(2747, 1879064360, "톿"), PKind)
 						WC = WC + 1
 					End If
 				Next 

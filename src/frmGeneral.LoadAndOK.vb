@@ -819,7 +819,7 @@ Partial Friend Class frmGeneral
 	End Sub
 	
 	
-    Private Sub Label11_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label11.Click
+    Private Sub Label11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label11.Click
         Pro12.ShowDialog()
 
     End Sub

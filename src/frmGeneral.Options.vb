@@ -174,43 +174,43 @@ Partial Friend Class frmGeneral
     End Sub
 	
 	Private Sub ComboYnam_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ComboYnam.SelectedIndexChanged
-        Dim Ymin As Short
+        Dim YearCount As Short
         Dim i As Object
-        Dim utagsyo As Short
+        Dim ThisYear As Short
         ComboYno.Items.Clear()
-        utagsyo = VB.Year(Now)
+        ThisYear = VB.Year(Now)
         Select Case ComboYnam.Text
             Case j.StringHolder.GetString(412, 1879053604, "桘螎")
-                Ymin = utagsyo - 1899
+                YearCount = ThisYear - 1899
 
             Case j.StringHolder.GetString(413, 1879053610, ChrW(&HE1C6) & "ﮯ")
-                Ymin = utagsyo - 2018
+                YearCount = ThisYear - 2018
 
             Case j.StringHolder.GetString(414, 1879053616, "⒘" & ChrW(&H18FC))
-                Ymin = 30
+                YearCount = 30
 
             Case j.StringHolder.GetString(415, 1879053622, "ꙉ铩")
-                Ymin = 63
+                YearCount = 63
 
             Case j.StringHolder.GetString(416, 1879053628, "ཥ㴠")
-                Ymin = 14
+                YearCount = 14
 
             Case j.StringHolder.GetString(417, 1879053634, ChrW(&HF0E6) & "禍")
-                Ymin = 44
+                YearCount = 44
 
             Case Else
-                Ymin = 0
+                YearCount = 0
 
         End Select
         Select Case ComboYnam.Text
             Case j.StringHolder.GetString(418, 1879053604, "桘螎")
-                For i = 1 To Ymin
+                For i = 1 To YearCount
                     ComboYno.Items.Insert(i - 1, 1899 + i)
                 Next i
             Case j.StringHolder.GetString(419, 1879053640, "ᙧ㹥")
                 ComboYno.Items.Insert(0, j.StringHolder.GetString(420, 1879053640, "ᙧ㹥"))
             Case Else
-                For i = 1 To Ymin
+                For i = 1 To YearCount
                     ComboYno.Items.Insert(i - 1, i)
                 Next i
         End Select

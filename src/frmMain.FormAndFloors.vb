@@ -63,7 +63,7 @@ Partial Friend Class frmMain
 
 
     Private Sub frmMain_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Activated
-        Dim BtnName As System.Windows.Forms.ToolStripButton
+        Dim Btn As System.Windows.Forms.ToolStripButton
         If Not bLoaded Then
             Exit Sub
         End If
@@ -73,32 +73,32 @@ Partial Friend Class frmMain
         On Error GoTo MenuErr
         If Not IsNothing(ActiveMdiChild) Then '（アクティブ・ビジュアル・コンポーネントが当該する時
             If ActiveMdiChild.Text = StringHolder.GetString(799, 1879050007, "Ì楐") Then
-                BtnName = tbToolBar.Items.Item(StringHolder.GetString(800, 1879055298, "韝ċ﹄"))
-                BtnName.Checked = True
-                BtnName = tbToolBar.Items.Item(StringHolder.GetString(801, 1879055306, "钛ɉﴅ"))
-                BtnName.Checked = False
-                BtnName = tbToolBar.Items.Item(StringHolder.GetString(802, 1879055314, "冉읗㠚"))
-                BtnName.Checked = False
+                Btn = tbToolBar.Items.Item(StringHolder.GetString(800, 1879055298, "韝ċ﹄"))
+                Btn.Checked = True
+                Btn = tbToolBar.Items.Item(StringHolder.GetString(801, 1879055306, "钛ɉﴅ"))
+                Btn.Checked = False
+                Btn = tbToolBar.Items.Item(StringHolder.GetString(802, 1879055314, "冉읗㠚"))
+                Btn.Checked = False
                 mnu1F.Checked = True '「1階」メニュー.checked = True
                 mnu2F.Checked = False '「2階」メニュー.checked = False
                 mnu3F.Checked = False '「3階」メニュー.checked = False
             ElseIf ActiveMdiChild.Text = StringHolder.GetString(803, 1879050365, "鷊" & ChrW(&HF457)) Then
-                BtnName = tbToolBar.Items.Item(StringHolder.GetString(804, 1879055298, "韝ċ﹄"))
-                BtnName.Checked = False
-                BtnName = tbToolBar.Items.Item(StringHolder.GetString(805, 1879055306, "钛ɉﴅ"))
-                BtnName.Checked = True
-                BtnName = tbToolBar.Items.Item(StringHolder.GetString(806, 1879055314, "冉읗㠚"))
-                BtnName.Checked = False
+                Btn = tbToolBar.Items.Item(StringHolder.GetString(804, 1879055298, "韝ċ﹄"))
+                Btn.Checked = False
+                Btn = tbToolBar.Items.Item(StringHolder.GetString(805, 1879055306, "钛ɉﴅ"))
+                Btn.Checked = True
+                Btn = tbToolBar.Items.Item(StringHolder.GetString(806, 1879055314, "冉읗㠚"))
+                Btn.Checked = False
                 mnu1F.Checked = False '「1階」メニュー.checked = False
                 mnu2F.Checked = True '「2階」メニュー.checked = True
                 mnu3F.Checked = False '「3階」メニュー.checked = False
             ElseIf ActiveMdiChild.Text = StringHolder.GetString(807, 1879050423, "랂" & ChrW(&HDE1C)) Then
-                BtnName = tbToolBar.Items.Item(StringHolder.GetString(808, 1879055298, "韝ċ﹄"))
-                BtnName.Checked = False
-                BtnName = tbToolBar.Items.Item(StringHolder.GetString(809, 1879055306, "钛ɉﴅ"))
-                BtnName.Checked = False
-                BtnName = tbToolBar.Items.Item(StringHolder.GetString(810, 1879055314, "冉읗㠚"))
-                BtnName.Checked = True
+                Btn = tbToolBar.Items.Item(StringHolder.GetString(808, 1879055298, "韝ċ﹄"))
+                Btn.Checked = False
+                Btn = tbToolBar.Items.Item(StringHolder.GetString(809, 1879055306, "钛ɉﴅ"))
+                Btn.Checked = False
+                Btn = tbToolBar.Items.Item(StringHolder.GetString(810, 1879055314, "冉읗㠚"))
+                Btn.Checked = True
                 mnu1F.Checked = False '「1階」メニュー.checked = False
                 mnu2F.Checked = False '「2階」メニュー.checked = False
                 mnu3F.Checked = True '「3階」メニュー.checked = True
@@ -269,16 +269,16 @@ MenuErr:
     End Sub
 
     Public Sub mnu1F_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnu1F.Click, 階_１.Click
-        Dim BtnName As System.Windows.Forms.ToolStripButton
+        Dim Btn As System.Windows.Forms.ToolStripButton
         If Not (OutLineInput = True And OutLineCou(GKai) > 0 And OutCheck(GKai) = False) And Not (WallInput = True And WallCou(GKai) > 0 And WallCheck(GKai) = False) Then
             GKai = 1
             Call AllFalse()
-            BtnName = tbToolBar.Items.Item(StringHolder.GetString(831, 1879055298, "韝ċ﹄"))
-            BtnName.Checked = True '「1階」メニュー.checked = True
-            BtnName = tbToolBar.Items.Item(StringHolder.GetString(832, 1879055306, "钛ɉﴅ"))
-            BtnName.Checked = False '「2階」メニュー.checked = False
-            BtnName = tbToolBar.Items.Item(StringHolder.GetString(833, 1879055314, "冉읗㠚"))
-            BtnName.Checked = False '「3階」メニュー.checked = False
+            Btn = tbToolBar.Items.Item(StringHolder.GetString(831, 1879055298, "韝ċ﹄"))
+            Btn.Checked = True '「1階」メニュー.checked = True
+            Btn = tbToolBar.Items.Item(StringHolder.GetString(832, 1879055306, "钛ɉﴅ"))
+            Btn.Checked = False '「2階」メニュー.checked = False
+            Btn = tbToolBar.Items.Item(StringHolder.GetString(833, 1879055314, "冉읗㠚"))
+            Btn.Checked = False '「3階」メニュー.checked = False
             mnu1F.Checked = True '「1階」メニュー.checked = True
             mnu2F.Checked = False '「2階」メニュー.checked = False
             mnu3F.Checked = False '「3階」メニュー.checked = False
@@ -291,8 +291,8 @@ MenuErr:
             frmFloor(1).BringToFront()
             Call FloorLineShow()
         Else
-            BtnName = tbToolBar.Items.Item(StringHolder.GetString(835, 1879055298, "韝ċ﹄"))
-            BtnName.Checked = False '「1階」メニュー.checked = False
+            Btn = tbToolBar.Items.Item(StringHolder.GetString(835, 1879055298, "韝ċ﹄"))
+            Btn.Checked = False '「1階」メニュー.checked = False
             mnu1F.Checked = False '「1階」メニュー.checked = False
         End If
     End Sub
@@ -306,17 +306,17 @@ MenuErr:
     End Sub
 
     Public Sub mnu2F_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnu2F.Click, 階_２.Click
-        Dim BtnName As System.Windows.Forms.ToolStripButton
+        Dim Btn As System.Windows.Forms.ToolStripButton
 
         If Not (OutLineInput = True And OutLineCou(GKai) > 0 And OutCheck(GKai) = False) And Not (WallInput = True And WallCou(GKai) > 0 And WallCheck(GKai) = False) Then
             GKai = 2
             Call AllFalse()
-            BtnName = tbToolBar.Items.Item(StringHolder.GetString(836, 1879055298, "韝ċ﹄"))
-            BtnName.Checked = False '「1階」メニュー.checked = False
-            BtnName = tbToolBar.Items.Item(StringHolder.GetString(837, 1879055306, "钛ɉﴅ"))
-            BtnName.Checked = True '「2階」メニュー.checked = True
-            BtnName = tbToolBar.Items.Item(StringHolder.GetString(838, 1879055314, "冉읗㠚"))
-            BtnName.Checked = False '「3階」メニュー.checked = False
+            Btn = tbToolBar.Items.Item(StringHolder.GetString(836, 1879055298, "韝ċ﹄"))
+            Btn.Checked = False '「1階」メニュー.checked = False
+            Btn = tbToolBar.Items.Item(StringHolder.GetString(837, 1879055306, "钛ɉﴅ"))
+            Btn.Checked = True '「2階」メニュー.checked = True
+            Btn = tbToolBar.Items.Item(StringHolder.GetString(838, 1879055314, "冉읗㠚"))
+            Btn.Checked = False '「3階」メニュー.checked = False
             mnu1F.Checked = False '「1階」メニュー.checked = False
             mnu2F.Checked = True '「2階」メニュー.checked = True
             mnu3F.Checked = False '「3階」メニュー.checked = False
@@ -328,23 +328,23 @@ MenuErr:
             frmFloor(2).BringToFront()
             Call FloorLineShow()
         Else
-            BtnName = tbToolBar.Items.Item(StringHolder.GetString(840, 1879055306, "钛ɉﴅ"))
-            BtnName.Checked = False '「2階」メニュー.checked = False
+            Btn = tbToolBar.Items.Item(StringHolder.GetString(840, 1879055306, "钛ɉﴅ"))
+            Btn.Checked = False '「2階」メニュー.checked = False
             mnu2F.Checked = False '「2階」メニュー.checked = False
         End If
     End Sub
 
     Public Sub mnu3F_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnu3F.Click, 階_３.Click
-        Dim BtnName As System.Windows.Forms.ToolStripButton
+        Dim Btn As System.Windows.Forms.ToolStripButton
         If Not (OutLineInput = True And OutLineCou(GKai) > 0 And OutCheck(GKai) = False) And Not (WallInput = True And WallCou(GKai) > 0 And WallCheck(GKai) = False) Then
             GKai = 3
             Call AllFalse()
-            BtnName = tbToolBar.Items.Item(StringHolder.GetString(841, 1879055298, "韝ċ﹄"))
-            BtnName.Checked = False '「1階」メニュー.checked = False
-            BtnName = tbToolBar.Items.Item(StringHolder.GetString(842, 1879055306, "钛ɉﴅ"))
-            BtnName.Checked = False '「2階」メニュー.checked = False
-            BtnName = tbToolBar.Items.Item(StringHolder.GetString(843, 1879055314, "冉읗㠚"))
-            BtnName.Checked = True '「3階」メニュー.checked = True
+            Btn = tbToolBar.Items.Item(StringHolder.GetString(841, 1879055298, "韝ċ﹄"))
+            Btn.Checked = False '「1階」メニュー.checked = False
+            Btn = tbToolBar.Items.Item(StringHolder.GetString(842, 1879055306, "钛ɉﴅ"))
+            Btn.Checked = False '「2階」メニュー.checked = False
+            Btn = tbToolBar.Items.Item(StringHolder.GetString(843, 1879055314, "冉읗㠚"))
+            Btn.Checked = True '「3階」メニュー.checked = True
             mnu1F.Checked = False '「1階」メニュー.checked = False
             mnu2F.Checked = False '「2階」メニュー.checked = False
             mnu3F.Checked = True '「3階」メニュー.checked = True
@@ -361,8 +361,8 @@ MenuErr:
             End Try
 
         Else
-            BtnName = tbToolBar.Items.Item(StringHolder.GetString(845, 1879055314, "冉읗㠚"))
-            BtnName.Checked = False '「3階」メニュー.checked = False
+            Btn = tbToolBar.Items.Item(StringHolder.GetString(845, 1879055314, "冉읗㠚"))
+            Btn.Checked = False '「3階」メニュー.checked = False
             mnu3F.Checked = False '「3階」メニュー.checked = False
         End If
     End Sub
@@ -373,11 +373,11 @@ MenuErr:
     End Sub
 
     Public Sub mnumakeColumn_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnumakeColumn.Click, 柱の入力.Click
-        Dim BtnName As System.Windows.Forms.ToolStripButton
+        Dim Btn As System.Windows.Forms.ToolStripButton
         On Error Resume Next
         If Not (ActiveMdiChild.Text = StringHolder.GetString(846, 1879050007, "Ì楐") Or ActiveMdiChild.Text = StringHolder.GetString(847, 1879050365, "鷊" & ChrW(&HF457)) Or ActiveMdiChild.Text = StringHolder.GetString(848, 1879050423, "랂" & ChrW(&HDE1C))) Then
-            BtnName = 柱の入力
-            BtnName.Checked = False
+            Btn = 柱の入力
+            Btn.Checked = False
         Else
             On Error GoTo 0
             If Not (OutLineInput = True And OutLineCou(GKai) > 0 And OutCheck(GKai) = False) And Not (WallInput = True And WallCou(GKai) > 0 And WallCheck(GKai) = False) Then
@@ -385,8 +385,8 @@ MenuErr:
                     Call AllFalse()
                     Call FrameInput()
                     Toolbar1.Visible = True
-                    BtnName = 柱の入力
-                    BtnName.Checked = True
+                    Btn = 柱の入力
+                    Btn.Checked = True
                     mnumakeColumn.Checked = True
                     FrameCol.Visible = True
                     FrameTWall.Visible = True
@@ -396,8 +396,8 @@ MenuErr:
                     Call AllFalse()
                 End If
             Else
-                BtnName = 柱の入力
-                BtnName.Checked = False
+                Btn = 柱の入力
+                Btn.Checked = False
                 mnumakeColumn.Checked = False
             End If
             SaveCHK = False '    セーブ可.Value = False
