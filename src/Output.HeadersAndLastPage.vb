@@ -68,16 +68,16 @@ Partial Module Output
         End If
         With obj
             .FontSize = 10.5
-            .FontName = j.StringHolder.GetString(2115, 1879066474, "ＭＳ ゴシック")
+            .FontName = StringHolder.GetString(2115, 1879066474, "ＭＳ ゴシック")
             .FontItalic = True
             .SetFont()
             .CurrentX = 684
             .CurrentY = 600
-            obj.Print(j.StringHolder.GetString(2116, 1879066506, "≸≕≔∀∃∅∇∞≠≑≗∋∋∕∝∞≩∥∳") &
-                My.Application.Info.Version.Major & j.StringHolder.GetString(2117, 1879049485, "¸") &
-                My.Application.Info.Version.Minor & j.StringHolder.GetString(2118, 1879049485, "¸") &
-                My.Application.Info.Version.Revision & j.StringHolder.GetString(2119, 1879066546, "　第") &
-                PP & j.StringHolder.GetString(2058, 1879066541, "頁"))
+            obj.Print(StringHolder.GetString(2116, 1879066506, "≸≕≔∀∃∅∇∞≠≑≗∋∋∕∝∞≩∥∳") &
+                My.Application.Info.Version.Major & StringHolder.GetString(2117, 1879049485, "¸") &
+                My.Application.Info.Version.Minor & StringHolder.GetString(2118, 1879049485, "¸") &
+                My.Application.Info.Version.Revision & StringHolder.GetString(2119, 1879066546, "　第") &
+                PP & StringHolder.GetString(2058, 1879066541, "頁"))
             s = CStr(Now)
             .CurrentX = 10764 - .TextWidth(s)
             .CurrentY = 600
@@ -85,7 +85,7 @@ Partial Module Output
             .FontItalic = False
             .FontBold = True
             .FontSize = 12
-            .FontName = j.StringHolder.GetString(2120, 1879050683, "ＭＳ 明朝")
+            .FontName = StringHolder.GetString(2120, 1879050683, "ＭＳ 明朝")
             .SetFont()
             .CurrentX = 684
             .CurrentY = 989

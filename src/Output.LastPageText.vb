@@ -6,7 +6,7 @@ Partial Module Output
         Dim a, b As Short
         For a = 1 To maxLines
             For b = 1 To Len(text)
-                If InStr(text, j.StringHolder.GetString(1995, 1879062217, "헤헠"), CompareMethod.Binary) = b Then
+                If InStr(text, StringHolder.GetString(1995, 1879062217, "헤헠"), CompareMethod.Binary) = b Then
                     Obj.CurrentX = x
                     Obj.CurrentY = y + (a - 1) * 270
                     Obj.Print(Left(text, b - 1))
@@ -27,7 +27,7 @@ Partial Module Output
                 Obj.CurrentX = x
                 Obj.CurrentY = y + (a - 1) * 270
                 Obj.Print(text)
-                text = j.StringHolder.GetString(1996, 1879048243, "")
+                text = StringHolder.GetString(1996, 1879048243, "")
             End If
 NextLine:
         Next a

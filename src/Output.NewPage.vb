@@ -17,29 +17,29 @@ Partial Module Output
         End If
         With obj
             .FontSize = 10.5
-            .FontName = j.StringHolder.GetString(2115, 1879066474,
+            .FontName = StringHolder.GetString(2115, 1879066474,
             "ＭＳ ゴシック")
             .FontItalic = True
             .SetFont()
             .CurrentX = 684
             .CurrentY = 600
-            obj.Print(j.StringHolder.GetString(2116, 1879066506,
+            obj.Print(StringHolder.GetString(2116, 1879066506,
             "≸≕≔∀∃∅∇∞≠≑≗∋∋∕∝∞≩∥∳") &
             My.Application.Info.Version.Major &
-            j.StringHolder.GetString(2117, 1879049485, "¸") &
+            StringHolder.GetString(2117, 1879049485, "¸") &
             My.Application.Info.Version.Minor &
-            j.StringHolder.GetString(2118, 1879049485, "¸") &
+            StringHolder.GetString(2118, 1879049485, "¸") &
             My.Application.Info.Version.Revision &
-            j.StringHolder.GetString(2119, 1879066546,
+            StringHolder.GetString(2119, 1879066546,
             "　第") & PP & _
-                     j.StringHolder.GetString(2058, 1879066541,
+                     StringHolder.GetString(2058, 1879066541,
             "頁"))
             dateText = CStr(Now)
             .CurrentX = 10764 - .TextWidth(dateText)
             .CurrentY = 600
             obj.Print(dateText)
             .FontItalic = False
-            .FontName = j.StringHolder.GetString(2120, 1879050683,
+            .FontName = StringHolder.GetString(2120, 1879050683,
             "ＭＳ 明朝")
             .SetFont()
             Gyo = 1

@@ -152,7 +152,7 @@ Partial Friend Class frmGeneral
                 If Jiban >= 1.1F And Jiban <= 1.5F Then
                     Text_Jiban.Text = Jiban
                 Else
-                    Text_Jiban.Text = j.StringHolder.GetString(409, 1879053596, "칿칡칥")
+                    Text_Jiban.Text = StringHolder.GetString(409, 1879053596, "칿칡칥")
                 End If
             Else
                 Text_Jiban.Visible = False
@@ -162,10 +162,10 @@ Partial Friend Class frmGeneral
 
     Private Sub Text_Jiban_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Text_Jiban.TextChanged
         If Val(Text_Jiban.Text) < 1 Then
-            Text_Jiban.Text = j.StringHolder.GetString(410, 1879050135, "᭔ᭈ᭗")
+            Text_Jiban.Text = StringHolder.GetString(410, 1879050135, "᭔ᭈ᭗")
         End If
         If Val(Text_Jiban.Text) > 1.5 Then
-            Text_Jiban.Text = j.StringHolder.GetString(411, 1879053596, "칿칡칥")
+            Text_Jiban.Text = StringHolder.GetString(411, 1879053596, "칿칡칥")
         End If
     End Sub
 
@@ -180,22 +180,22 @@ Partial Friend Class frmGeneral
         ComboYno.Items.Clear()
         ThisYear = VB.Year(Now)
         Select Case ComboYnam.Text
-            Case j.StringHolder.GetString(412, 1879053604, "桘螎")
+            Case StringHolder.GetString(412, 1879053604, "桘螎")
                 YearCount = ThisYear - 1899
 
-            Case j.StringHolder.GetString(413, 1879053610, ChrW(&HE1C6) & "ﮯ")
+            Case StringHolder.GetString(413, 1879053610, ChrW(&HE1C6) & "ﮯ")
                 YearCount = ThisYear - 2018
 
-            Case j.StringHolder.GetString(414, 1879053616, "⒘" & ChrW(&H18FC))
+            Case StringHolder.GetString(414, 1879053616, "⒘" & ChrW(&H18FC))
                 YearCount = 30
 
-            Case j.StringHolder.GetString(415, 1879053622, "ꙉ铩")
+            Case StringHolder.GetString(415, 1879053622, "ꙉ铩")
                 YearCount = 63
 
-            Case j.StringHolder.GetString(416, 1879053628, "ཥ㴠")
+            Case StringHolder.GetString(416, 1879053628, "ཥ㴠")
                 YearCount = 14
 
-            Case j.StringHolder.GetString(417, 1879053634, ChrW(&HF0E6) & "禍")
+            Case StringHolder.GetString(417, 1879053634, ChrW(&HF0E6) & "禍")
                 YearCount = 44
 
             Case Else
@@ -203,12 +203,12 @@ Partial Friend Class frmGeneral
 
         End Select
         Select Case ComboYnam.Text
-            Case j.StringHolder.GetString(418, 1879053604, "桘螎")
+            Case StringHolder.GetString(418, 1879053604, "桘螎")
                 For i = 1 To YearCount
                     ComboYno.Items.Insert(i - 1, 1899 + i)
                 Next i
-            Case j.StringHolder.GetString(419, 1879053640, "ᙧ㹥")
-                ComboYno.Items.Insert(0, j.StringHolder.GetString(420, 1879053640, "ᙧ㹥"))
+            Case StringHolder.GetString(419, 1879053640, "ᙧ㹥")
+                ComboYno.Items.Insert(0, StringHolder.GetString(420, 1879053640, "ᙧ㹥"))
             Case Else
                 For i = 1 To YearCount
                     ComboYno.Items.Insert(i - 1, i)

@@ -8,9 +8,9 @@ Partial Friend Class frmMain
         'AllFalse ツール
         Toolbar1.Visible = False
         外周の入力.Checked = False
-        CType(tbToolBar.Items(j.StringHolder.GetString(754, &H70001C1E, "榛ĵ怹揆")), ToolStripButton).Checked = False
+        CType(tbToolBar.Items(StringHolder.GetString(754, &H70001C1E, "榛ĵ怹揆")), ToolStripButton).Checked = False
         柱の入力.Checked = False
-        CType(tbToolBar.Items(j.StringHolder.GetString(756, &H70001C4A, "禣ꀕ좻꦳ꩌ")), ToolStripButton).Checked = False
+        CType(tbToolBar.Items(StringHolder.GetString(756, &H70001C4A, "禣ꀕ좻꦳ꩌ")), ToolStripButton).Checked = False
         mnumakeOutline.Checked = False
         mnumakeWall.Checked = False
         mnumakeColumn.Checked = False

@@ -674,7 +674,7 @@ Partial Class frmMain
 		'壁の入力
 		'
 		Me.壁の入力.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
-		Me.壁の入力.Name = j.StringHolder.GetString(754, &H70001C1E, "榛ĵ怹揆")
+		Me.壁の入力.Name = StringHolder.GetString(754, &H70001C1E, "榛ĵ怹揆")
 		Me.壁の入力.Text = "壁の入力"
 		'
 		'柱の入力
@@ -686,7 +686,7 @@ Partial Class frmMain
 		'腰壁の入力
 		'
 		Me.腰壁の入力.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
-		Me.腰壁の入力.Name = j.StringHolder.GetString(756, &H70001C4A, "禣ꀕ좻꦳ꩌ")
+		Me.腰壁の入力.Name = StringHolder.GetString(756, &H70001C4A, "禣ꀕ좻꦳ꩌ")
 		Me.腰壁の入力.Text = "腰壁の入力"
 		'
 		'_tbToolBar_Button20

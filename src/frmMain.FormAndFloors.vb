@@ -1,7 +1,6 @@
 Imports Microsoft.VisualBasic.Compatibility
 Imports Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6
 Imports System.Drawing.Printing
-Imports j
 
 Partial Friend Class frmMain
     Inherits System.Windows.Forms.Form
