@@ -92,20 +92,20 @@ Public Class PictureBoxHelper
 
     Private Sub Line(ByVal hdc As IntPtr, ByVal x1 As Single, ByVal y1 As Single, ByVal x2 As Single, ByVal y2 As Single, ByVal color As System.Drawing.Color)
 
-        Dim acco As AttachedPen = Nothing
+        Dim selectedPen As AttachedPen = Nothing
         x1 = Twips2Pixels(x1)
         y1 = Twips2Pixels(y1)
         x2 = Twips2Pixels(x2)
         y2 = Twips2Pixels(y2)
         Try
-            acco = New AttachedPen(hdc, _DrawStyle, _DrawWidth, color)
+            selectedPen = New AttachedPen(hdc, _DrawStyle, _DrawWidth, color)
             Dim orgPoint As New W32POINT
             Win32LinesCurves.MoveToEx(hdc, x1, y1, orgPoint)
             Win32LinesCurves.LineTo(hdc, x2, y2)
         Catch ex As Exception
         Finally
-            If Not IsNothing(acco) Then
-                acco.Dispose()
+            If Not IsNothing(selectedPen) Then
+                selectedPen.Dispose()
             End If
         End Try
     End Sub
@@ -113,16 +113,16 @@ Public Class PictureBoxHelper
     Private Sub LineTo(ByVal hdc As IntPtr, ByVal endX As Single, ByVal endY As Single, ByVal iColor As Long)
 
         Dim color As System.Drawing.Color = System.Drawing.ColorTranslator.FromOle(iColor)
-        Dim acco As AttachedPen = Nothing
+        Dim selectedPen As AttachedPen = Nothing
         endX = Twips2Pixels(endX)
         endY = Twips2Pixels(endY)
         Try
-            acco = New AttachedPen(hdc, _DrawStyle, _DrawWidth, color)
+            selectedPen = New AttachedPen(hdc, _DrawStyle, _DrawWidth, color)
             Win32LinesCurves.LineTo(hdc, endX, endY)
         Catch ex As Exception
         Finally
-            If Not IsNothing(acco) Then
-                acco.Dispose()
+            If Not IsNothing(selectedPen) Then
+                selectedPen.Dispose()
             End If
         End Try
     End Sub
@@ -163,23 +163,23 @@ Public Class PictureBoxHelper
     End Sub
 
     Private Sub Rectangle(ByVal hdc As IntPtr, ByVal x1 As Single, ByVal y1 As Single, ByVal x2 As Single, ByVal y2 As Single, ByVal iColor As Long)
-        Dim accob As AttachedBrush = Nothing
-        Dim acco As AttachedPen = Nothing
+        Dim selectedBrush As AttachedBrush = Nothing
+        Dim selectedPen As AttachedPen = Nothing
         x1 = Twips2Pixels(x1)
         y1 = Twips2Pixels(y1)
         x2 = Twips2Pixels(x2)
         y2 = Twips2Pixels(y2)
         Try
-            acco = New AttachedPen(hdc, 0, _DrawWidth, System.Drawing.ColorTranslator.FromOle(iColor))
-            accob = CreateFillBrush(hdc)
+            selectedPen = New AttachedPen(hdc, 0, _DrawWidth, System.Drawing.ColorTranslator.FromOle(iColor))
+            selectedBrush = CreateFillBrush(hdc)
             Win32FilledShapes.Rectangle(hdc, x1, y1, x2, y2)
         Catch ex As Exception
         Finally
-            If Not IsNothing(accob) Then
-                accob.Dispose()
+            If Not IsNothing(selectedBrush) Then
+                selectedBrush.Dispose()
             End If
-            If Not IsNothing(acco) Then
-                acco.Dispose()
+            If Not IsNothing(selectedPen) Then
+                selectedPen.Dispose()
             End If
         End Try
     End Sub
@@ -204,26 +204,26 @@ Public Class PictureBoxHelper
     End Sub
 
     Private Sub Circle(ByVal hdc As IntPtr, ByVal centerX As Single, ByVal centerY As Single, ByVal size As Single, ByVal iColor As Long)
-        Dim accob As AttachedBrush = Nothing
-        Dim acco As AttachedPen = Nothing
+        Dim selectedBrush As AttachedBrush = Nothing
+        Dim selectedPen As AttachedPen = Nothing
 
         centerX = Twips2Pixels(centerX)
         centerY = Twips2Pixels(centerY)
         size = Twips2Pixels(size)
         Try
-            acco = New AttachedPen(hdc, _DrawStyle, _DrawWidth, iColor)
-            accob = CreateFillBrush(hdc)
+            selectedPen = New AttachedPen(hdc, _DrawStyle, _DrawWidth, iColor)
+            selectedBrush = CreateFillBrush(hdc)
             Dim x1 As Integer = centerX - size
             Dim y1 As Integer = centerY - size
             Win32FilledShapes.Ellipse(hdc, x1, y1, centerX + size, centerY + size)
 
         Catch ex As Exception
         Finally
-            If Not IsNothing(acco) Then
-                acco.Dispose()
+            If Not IsNothing(selectedPen) Then
+                selectedPen.Dispose()
             End If
-            If Not IsNothing(accob) Then
-                accob.Dispose()
+            If Not IsNothing(selectedBrush) Then
+                selectedBrush.Dispose()
             End If
         End Try
 
@@ -237,15 +237,15 @@ Public Class PictureBoxHelper
     End Sub
 
     Private Sub Circle2(ByVal hdc As IntPtr, ByVal centerX As Single, ByVal centerY As Single, ByVal size As Single, ByVal iColor As Long)
-        Dim accob As AttachedBrush = Nothing
-        Dim acco As AttachedPen = Nothing
+        Dim selectedBrush As AttachedBrush = Nothing
+        Dim selectedPen As AttachedPen = Nothing
 
         centerX = Twips2Pixels(centerX)
         centerY = Twips2Pixels(centerY)
         size = Twips2Pixels(size)
         Try
-            acco = New AttachedPen(hdc, _DrawStyle, _DrawWidth, iColor)
-            accob = CreateFillBrush(hdc)
+            selectedPen = New AttachedPen(hdc, _DrawStyle, _DrawWidth, iColor)
+            selectedBrush = CreateFillBrush(hdc)
             Dim orgPoint As New W32POINT
             Dim x1 As Integer = centerX - (size * 0.6)
             Dim y1 As Integer = centerY - (size * 0.6)
@@ -264,11 +264,11 @@ Public Class PictureBoxHelper
             Win32LinesCurves.LineTo(hdc, xx2, yy1)
         Catch ex As Exception
         Finally
-            If Not IsNothing(acco) Then
-                acco.Dispose()
+            If Not IsNothing(selectedPen) Then
+                selectedPen.Dispose()
             End If
-            If Not IsNothing(accob) Then
-                accob.Dispose()
+            If Not IsNothing(selectedBrush) Then
+                selectedBrush.Dispose()
             End If
         End Try
     End Sub
@@ -280,25 +280,25 @@ Public Class PictureBoxHelper
     End Sub
 
     Private Sub Circle3(ByVal hdc As IntPtr, ByVal centerX As Single, ByVal centerY As Single, ByVal size As Single, ByVal iColor As Long)
-        Dim accob As AttachedBrush = Nothing
-        Dim acco As AttachedPen = Nothing
+        Dim selectedBrush As AttachedBrush = Nothing
+        Dim selectedPen As AttachedPen = Nothing
 
         centerX = Twips2Pixels(centerX)
         centerY = Twips2Pixels(centerY)
         size = Twips2Pixels(size)
         Try
-            acco = New AttachedPen(hdc, _DrawStyle, _DrawWidth, iColor)
-            accob = CreateFillBrush(hdc)
+            selectedPen = New AttachedPen(hdc, _DrawStyle, _DrawWidth, iColor)
+            selectedBrush = CreateFillBrush(hdc)
             Dim x1 As Integer = centerX - size
             Dim y1 As Integer = centerY - size
             Win32FilledShapes.Ellipse(hdc, x1, y1, centerX + size, centerY + size)
         Catch ex As Exception
         Finally
-            If Not IsNothing(acco) Then
-                acco.Dispose()
+            If Not IsNothing(selectedPen) Then
+                selectedPen.Dispose()
             End If
-            If Not IsNothing(accob) Then
-                accob.Dispose()
+            If Not IsNothing(selectedBrush) Then
+                selectedBrush.Dispose()
             End If
         End Try
     End Sub
@@ -345,8 +345,8 @@ Public Class PictureBoxHelper
         If IsNothing(obj.Image) Then
             Return
         End If
-        Using acc As New PictureBoxHelper(obj)
-            acc.Clear()
+        Using helper As New PictureBoxHelper(obj)
+            helper.Clear()
         End Using
     End Sub
 

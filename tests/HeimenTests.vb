@@ -38,11 +38,11 @@ Public Class HeimenTests
         Dim f As Heimen = OpenFloor(1)
         PictureBoxHelper.CLS(f.HeimenPic)
         With f.HeimenDraw
-            .DrawMode = 13 : .DrawWidth = 1 : .DrawStyle = 0
+            .DrawMode = BinaryRasterOpMode.R2_COPYPEN : .DrawWidth = 1 : .DrawStyle = 0
             .Line(480, 480, 1440, 480, ColorTranslator.ToOle(Color.Red))
-            .FillStyle = 0 : .FillColor = ColorTranslator.ToOle(Color.Blue)
+            .FillStyle = GDIConst.FillStyleType.vbFSSolid : .FillColor = ColorTranslator.ToOle(Color.Blue)
             .Rectangle(1920, 1920, 2880, 2880, ColorTranslator.ToOle(Color.Black))
-            .FillStyle = 1
+            .FillStyle = GDIConst.FillStyleType.vbFSTransparent
             .Rectangle(3840, 1920, 4800, 2880, ColorTranslator.ToOle(Color.Black))
             .Circle(1920, 4800, 480, ColorTranslator.ToOle(Color.Lime))
         End With
